@@ -1,0 +1,93 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Threading
+Namespace MyRadiomatismeFinale
+Public Class clsSocketManager
+
+    Private Playlist As DataGridView = Frm_Main.Playlist
+    Private LabelCurrentTitle As Label = Frm_Main.Lbl_CurrentTitle
+
+    Dim serverSocket As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+    Public mustQuit As Boolean = False
+    Dim Thread As System.Threading.Thread
+
+    Sub New()
+        Dim port As Integer : port = 4330  'Setup port
+        Try 'Setup serverSocket
+            serverSocket.Bind(New IPEndPoint(IPAddress.Any, port))
+            serverSocket.Listen(1)
+            Thread = New System.Threading.Thread(AddressOf ServerCheck)
+            Thread.Start()
+        Catch ex As Exception
+            Logger.LogMessage("Erreur lors de la mise en écoute du serveur.")
+            MessageBox.Show("Impossible de lancer le serveur d'écoute de My Radiomatisme." & vbCrLf & "Il est conseillé de relancer le logiciel.", "Avertissement", MessageBoxButtons.OK)
+        End Try
+    End Sub
+    Private Sub ServerCheck()
+        Dim clients As New ArrayList 'Keep track of all clients
+
+        Dim dSave As DateTime = DateTime.Now
+        Dim checkRead As New ArrayList 'Arraylist for the clients we want to see if there is something to read from
+        Do
+            'Add all clients into the ArrayList
+            checkRead = New ArrayList
+            checkRead.Add(serverSocket)     'Add server socket
+            checkRead.AddRange(clients) 'Add clients
+
+            Socket.Select(checkRead, Nothing, Nothing, 1000)     'Check only sockets for reading from, and timeout of 1000ms
+            If checkRead.Contains(serverSocket) Then        'If serverSocket has data, then it's a new client trying to connect
+                Dim newClient As Socket = serverSocket.Accept() 'Accept it
+                clients.Add(newClient)      'Add it in the client ArrayList
+                checkRead.Remove(serverSocket)  'And remove it from the read list
+            End If
+            For Each client As Socket In checkRead
+                Try
+                    Dim data(client.Available) As Byte 'Create a byte for all the information
+                    Dim length As Integer = client.Receive(data)    'Get the data, and the length of it
+                    If length = 0 Then  'If length = 0, then the user disconnected
+                        client.Shutdown(SocketShutdown.Both)
+                        client.Close()
+                        clients.Remove(client)
+                    Else
+                        HandleData(data, client)
+                    End If
+                    data = Nothing 'Clean up
+                    length = 0
+                Catch : clients.Remove(client) 'Error, so remove the client
+                End Try
+            Next
+            Windows.Forms.Application.DoEvents()
+        Loop Until mustQuit = True
+        serverSocket.Close()
+    End Sub
+
+
+    Private Sub HandleData(ByVal Data As Byte(), ByVal socket As Socket)
+        ReDim Preserve Data(Data.Length - 2) 'Cut 2 bytes from the Data. So the last characters from data.. [CRLF]
+        Dim strData As String 'String for the data
+
+        'Convert Data into strData
+        Dim encoding As New ASCIIEncoding
+        strData = encoding.GetString(Data)
+
+        'Split the data
+        Dim splitData As String() = strData.Split(vbLf)
+        'Determine which command we get
+
+        Select Case splitData(0)
+            Case "CURRENTTITLE"
+                socket.Send(encoding.GetBytes("CURRENTTITLE" & vbLf & LabelCurrentTitle.Text))
+            Case "ADDTOPLAYLIST"
+                Add_To_List(splitData(1).ToString, False, Frm_Main.Playlist, -1, 0, Nothing)
+                clsAudio.PlayNext(Playlist.Rows(0), -1, False, False)
+                socket.Send(encoding.GetBytes("ADDTOPLAYLIST" & vbLf & True))
+            Case Else
+                MsgBox(strData)
+        End Select
+
+    End Sub
+
+
+End Class
+End Namespace
