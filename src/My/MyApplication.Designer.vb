@@ -17,12 +17,12 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.MyPrirenoFinale.Frm_Main
+            Me.MainForm = Global.MyRadiomatismeFinale.Frm_Main
         End Sub
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = Global.MyPrirenoFinale.SplashLoading
+            Me.SplashScreen = Global.MyRadiomatismeFinale.SplashLoading
         End Sub
     End Class
 End Namespace

@@ -1,4 +1,4 @@
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class AudioControler
     Inherits System.Windows.Forms.UserControl
@@ -124,8 +124,8 @@ Partial Class AudioControler
         Me.lblCompressorAttack = New System.Windows.Forms.Label()
         Me.cbCompressor = New System.Windows.Forms.CheckBox()
         Me.Label65 = New System.Windows.Forms.Label()
-        Me.pb_plm_r = New MyPrirenoFinale.Controls.MRMProgressBar()
-        Me.pb_plm_l = New MyPrirenoFinale.Controls.MRMProgressBar()
+        Me.pb_plm_r = New MyRadiomatismeFinale.Controls.MRMProgressBar()
+        Me.pb_plm_l = New MyRadiomatismeFinale.Controls.MRMProgressBar()
         Me.Panel1.SuspendLayout()
         Me.PanelDAMP.SuspendLayout()
         CType(Me.nudDAMPHighLost, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1400,7 +1400,7 @@ Partial Class AudioControler
         Me.pb_plm_r.BackColor = System.Drawing.SystemColors.Control
         Me.pb_plm_r.BorderColor = System.Drawing.Color.Black
         Me.pb_plm_r.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pb_plm_r.Direction = MyPrirenoFinale.Controls.MRMProgressBar.ProgressBarDirection.Vertical
+        Me.pb_plm_r.Direction = MyRadiomatismeFinale.Controls.MRMProgressBar.ProgressBarDirection.Vertical
         Me.pb_plm_r.FillColor = System.Drawing.Color.DimGray
         Me.pb_plm_r.FillEndColor = System.Drawing.Color.Black
         Me.pb_plm_r.Location = New System.Drawing.Point(40, 27)
@@ -1417,7 +1417,7 @@ Partial Class AudioControler
         Me.pb_plm_l.BackColor = System.Drawing.SystemColors.Control
         Me.pb_plm_l.BorderColor = System.Drawing.Color.Black
         Me.pb_plm_l.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pb_plm_l.Direction = MyPrirenoFinale.Controls.MRMProgressBar.ProgressBarDirection.Vertical
+        Me.pb_plm_l.Direction = MyRadiomatismeFinale.Controls.MRMProgressBar.ProgressBarDirection.Vertical
         Me.pb_plm_l.FillColor = System.Drawing.Color.DimGray
         Me.pb_plm_l.FillEndColor = System.Drawing.Color.Black
         Me.pb_plm_l.Location = New System.Drawing.Point(6, 27)

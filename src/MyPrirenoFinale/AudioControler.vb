@@ -1,6 +1,6 @@
 Imports Un4seen.Bass
 Imports Un4seen.Bass.Misc
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 ''' <summary>
 ''' Settings panel for the output effects. Each section loads from Config, colours its panel by
 ''' on/off state, and writes changes back.
@@ -174,11 +174,11 @@ Public Class AudioControler
 
 	Private Sub tbWetDryDelay_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbWetDryDelay.Scroll
 		If isLoading Then Exit Sub
-		Config("DelayWetDry") = sender.Value
+		Config("DelayDryWet") = sender.Value
 		If Config("DelayEnabled") = False Then Exit Sub
 		If IsNothing(_Delay) Then Exit Sub
 		' Same scale as feedback: 4000 gives 0.4.
-		_Delay.WetDry = Config("DelayWetDry") / 10000
+		_Delay.WetDry = Config("DelayDryWet") / 10000
 	End Sub
 
 #End Region

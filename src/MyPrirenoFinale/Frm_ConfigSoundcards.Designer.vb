@@ -1,4 +1,4 @@
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Frm_ConfigSoundcards
     Inherits System.Windows.Forms.Form

@@ -3,7 +3,7 @@ Option Infer Off
 
 Imports Un4seen.Bass
 
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 Public Class Frm_ConfigSoundcards
 
     Private temp_Soundcard As Integer

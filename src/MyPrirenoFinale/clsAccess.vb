@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
-Imports MyPrirenoFinale.modVars
+Imports MyRadiomatismeFinale.modVars
 
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 
 Public Class clsAccess
     Private AccCon As OleDbConnection
@@ -23,9 +23,9 @@ Public Class clsAccess
         tempStr = IO.File.ReadAllText(My.Application.Info.DirectoryPath & "\Database.ini").Trim()
 
         ' The path is treated as absolute when it starts with a drive letter followed by ":\" or
-        ' ":/", or with "\\". Otherwise it is resolved against the program folder, so
-        ' "Database.mrm" becomes "<program folder>\Database.mrm".
-        If Not tempStr.Substring(1, 2) = ":/" AndAlso Not tempStr.Substring(1, 2) = ":\" AndAlso Not tempStr.Substring(0, 2) = "\\" Then
+        ' ":/", with "\\", or with "/" (Linux). Otherwise it is resolved against the program folder,
+        ' so "Database.mrm" becomes "<program folder>\Database.mrm".
+        If Not tempStr.Substring(1, 2) = ":/" AndAlso Not tempStr.Substring(1, 2) = ":\" AndAlso Not tempStr.Substring(0, 2) = "\\" AndAlso Not tempStr.StartsWith("/") Then
             tempStr = My.Application.Info.DirectoryPath & "\" & tempStr
         End If
 
@@ -84,6 +84,9 @@ Public Class clsAccess
 
         AccCmd = AccCon.CreateCommand()
         AccCmd.CommandText = QueryString
+        If Not IsNothing(QueryParameters) Then
+            For Each Value As Object In QueryParameters : AccCmd.Parameters.AddWithValue("?", Value) : Next
+        End If
 
         Try
             If FoundSelectCommand And Not FoundExecuteScalarCommand Then
@@ -124,6 +127,22 @@ Public Class clsAccess
         If VerifyExecuted AndAlso FoundInsertCreateOrUpdateCommand Then
             ComplexQuery = True
         End If
+    End Function
+
+    Private QueryParameters() As Object
+
+    ''' <summary>
+    ''' ComplexQuery for a query whose values are passed as parameters: each ? takes the next value.
+    ''' </summary>
+    Public Function ParameterQuery(ByVal QueryString As String, ByVal ParamArray Values() As Object) As Object
+        SyncLock Me
+            QueryParameters = Values
+            Try
+                Return ComplexQuery(QueryString)
+            Finally
+                QueryParameters = Nothing
+            End Try
+        End SyncLock
     End Function
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 ''' <summary>
 ''' Rotates the broadcaster's messages through the stream title, one at a time, each shown for its
 ''' own duration in seconds.

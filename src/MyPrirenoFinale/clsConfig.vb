@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 ''' <summary>
 ''' Caches mrm_config as key/value pairs. When the table is empty or cannot be read, defaults are
 ''' seeded first.
@@ -35,14 +35,14 @@ Public Class clsConfig
                 ' a reload the key holds whatever the reader returns.
                 Me.hashConfigValues.Item(Key) = value
 
-                If Not Access.ComplexQuery("UPDATE mrm_config SET Valeur = '" & MyPrirenoFinale.clsAccess.EscapeCharacters(CStr(value)) & "' WHERE IDConfig = '" & MyPrirenoFinale.clsAccess.EscapeCharacters(Key) & "'") Then
+                If Not Access.ComplexQuery("UPDATE mrm_config SET Valeur = '" & MyRadiomatismeFinale.clsAccess.EscapeCharacters(CStr(value)) & "' WHERE IDConfig = '" & MyRadiomatismeFinale.clsAccess.EscapeCharacters(Key) & "'") Then
                     System.Windows.Forms.MessageBox.Show("Impossible de sauver la valeur de l'option """ & Key & """." & Microsoft.VisualBasic.vbCrLf & Microsoft.VisualBasic.vbCrLf & Access.LastError)
                 End If
             Else
                 ' The two-value INSERT assumes the columns are IDConfig then Valeur. The cache is
                 ' filled only after the insert succeeds, so a failed insert lets a later set try
                 ' again.
-                If Not Access.ComplexQuery("INSERT INTO mrm_config VALUES ('" & MyPrirenoFinale.clsAccess.EscapeCharacters(Key) & "', '" & MyPrirenoFinale.clsAccess.EscapeCharacters(CStr(value)) & "')") Then
+                If Not Access.ComplexQuery("INSERT INTO mrm_config VALUES ('" & MyRadiomatismeFinale.clsAccess.EscapeCharacters(Key) & "', '" & MyRadiomatismeFinale.clsAccess.EscapeCharacters(CStr(value)) & "')") Then
                     MessageBox.Show("Erreur lors de l'insertion de la valeur """ & Key & """.")
                     Exit Property
                 End If

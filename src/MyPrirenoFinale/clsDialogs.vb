@@ -1,6 +1,6 @@
 Imports System.Environment
 
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 ''' <summary>
 ''' One shared OpenFileDialog keeps its filter and last selection between calls. Callers read the
 ''' chosen files from ofDialog.

@@ -2,7 +2,7 @@ Imports System.Threading
 Imports Un4seen.Bass
 Imports System.Data.OleDb
 
-Namespace MyPrirenoFinale
+Namespace MyRadiomatismeFinale
 Module modPlaylist
 
     Public Structure InternetStreamInformations
@@ -226,11 +226,11 @@ Module modPlaylist
         For i As Integer = 0 To Fichiers.Length - 1
             Frm_Main.LblPleaseWait.Text = "Ajout du fichier " & (i + 1).ToString & " sur " & Fichiers.Length.ToString & "..."
             ' The named argument leaves Position at -1, so the row is appended.
-            If Position = -1 Then : MyPrirenoFinale.Add_To_List(Fichiers(i).path, False, List, Fichiers(i).length, CategoryName:=EventName)
+            If Position = -1 Then : MyRadiomatismeFinale.Add_To_List(Fichiers(i).path, False, List, Fichiers(i).length, CategoryName:=EventName)
                 If i = 0 Then
                     If FirstFileMustPlayNow Then clsAudio.PlayNext(Frm_Main.Playlist.Rows(Frm_Main.Playlist.Rows.Count - 1), Frm_Main.Playlist.Rows.Count - 1, True, False)
                 End If
-            Else : MyPrirenoFinale.Add_To_List(Fichiers(i).path, False, List, Fichiers(i).length, Position, EventName)
+            Else : MyRadiomatismeFinale.Add_To_List(Fichiers(i).path, False, List, Fichiers(i).length, Position, EventName)
                 ' Each insert moves the next one down by one slot, so the files keep their order.
                 Position += 1
                 If i = 0 Then
@@ -260,11 +260,11 @@ Module modPlaylist
         End If
         For i As Integer = 0 To Fichiers.Length - 1
             Frm_Main.LblPleaseWait.Text = "Ajout du fichier " & (i + 1).ToString & " sur " & Fichiers.Length.ToString & "..."
-            If Position = -1 Then : MyPrirenoFinale.Add_To_List(Fichiers(i), False, List, CategoryName:=EventName)
+            If Position = -1 Then : MyRadiomatismeFinale.Add_To_List(Fichiers(i), False, List, CategoryName:=EventName)
                 If i = 0 Then
                     If FirstFileMustPlayNow Then clsAudio.PlayNext(Frm_Main.Playlist.Rows(Frm_Main.Playlist.Rows.Count - 1), Frm_Main.Playlist.Rows.Count - 1, True, False)
                 End If
-            Else : MyPrirenoFinale.Add_To_List(Fichiers(i), False, List, Position:=Position, CategoryName:=EventName)
+            Else : MyRadiomatismeFinale.Add_To_List(Fichiers(i), False, List, Position:=Position, CategoryName:=EventName)
                 Position += 1
                 If i = 0 Then
                     If FirstFileMustPlayNow Then Position -= 1 : clsAudio.PlayNext(Frm_Main.Playlist.Rows(Position), Position, True, False)
@@ -661,7 +661,7 @@ Module modPlaylist
             If (clsAudio.isPlaying) Then
                 ' The item on air finishes after its column 16 length minus the channel position,
                 ' both in bytes. The first listed air time is now plus that remainder.
-                last_musique_date = last_musique_date.AddSeconds(Audio.Bytes2Seconds(clsAudio.Channel(clsAudio.CurrentChannel).Row.Cells(16).Value - clsAudio.Channel(clsAudio.CurrentChannel).Position))
+                last_musique_date = last_musique_date.AddSeconds(Audio.Bytes2Seconds(clsAudio.Track(clsAudio.CurrentChannel).Row.Cells(16).Value - clsAudio.Track(clsAudio.CurrentChannel).Position))
             End If
 
             For i As Integer = 0 To Frm_Main.Playlist.Rows.Count - 1
@@ -744,10 +744,10 @@ Module modPlaylist
     ''' </summary>
     Sub MajDiffInfos()
         With Frm_Main
-            If Not IsNothing(clsAudio.Channel(clsAudio.CurrentChannel)) AndAlso Not IsNothing(clsAudio.Channel(clsAudio.CurrentChannel).Row) Then
-                strCategorie = clsAudio.Channel(clsAudio.CurrentChannel).Row.Cells(16).Value
-                .Lbl_CurrentTitle.Text = clsAudio.Channel(clsAudio.CurrentChannel).Row.Cells(3).Value & " - " & clsAudio.Channel(clsAudio.CurrentChannel).Row.Cells(4).Value
-                If clsAudio.Channel(clsAudio.CurrentChannel).Row.Cells(2).Value.StartsWith("http://") Then
+            If Not IsNothing(clsAudio.Track(clsAudio.CurrentChannel)) AndAlso Not IsNothing(clsAudio.Track(clsAudio.CurrentChannel).Row) Then
+                strCategorie = clsAudio.Track(clsAudio.CurrentChannel).Row.Cells(16).Value
+                .Lbl_CurrentTitle.Text = clsAudio.Track(clsAudio.CurrentChannel).Row.Cells(3).Value & " - " & clsAudio.Track(clsAudio.CurrentChannel).Row.Cells(4).Value
+                If clsAudio.Track(clsAudio.CurrentChannel).Row.Cells(2).Value.StartsWith("http://") Then
                     .Lbl_CurrentTitle.Text &= " (flux)"
                 End If
                 .Label9.Text = "Titre en diffusion"

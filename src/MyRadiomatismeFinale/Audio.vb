@@ -68,6 +68,22 @@ Public Class Audio
     Private WithEvents Timer_NonStopMusic As System.Windows.Forms.Timer
 
     ''' <summary>
+    ''' Initialise la carte son enregistrée par Frm_ConfigSoundcards (-1 = carte par défaut), avec
+    ''' son tampon et sa période de mise à jour, puis les timers et le canal de conversion.
+    ''' </summary>
+    Public Sub New()
+        Bass.BASS_SetConfig(BASSConfig.BASS_CONFIG_BUFFER, CInt(Config("SoundCardBuffer")))
+        Bass.BASS_SetConfig(BASSConfig.BASS_CONFIG_UPDATEPERIOD, CInt(Config("SoundCardUpdateInterval")))
+        Bass.BASS_Init(CInt(Config("SoundCardNumber")), 44100, BASSInit.BASS_DEVICE_DEFAULT, IntPtr.Zero)
+        RecreateChannelOperations()
+        MetaChanged = New SYNCPROC(AddressOf Frm_Main.HTTPMetaTags)
+        TimerLiner = New System.Windows.Forms.Timer
+        TimerFree = New System.Windows.Forms.Timer With {.Interval = 1000}
+        TimerFree.Start()
+        Timer_NonStopMusic = New System.Windows.Forms.Timer With {.Interval = 1000}
+    End Sub
+
+    ''' <summary>
     ''' Index 0 selects Track_0; any other value, including fractions, selects Track_1.
     ''' </summary>
     Default Public Property Track(ByVal i As Single) As Track
@@ -559,7 +575,7 @@ Public Class Audio
         CueOut = cl.CueOut
     End Sub
 
-    Public Function isPlaying(Optional ByVal NumChan As Short = -1) As Boolean
+    Public Function isPlaying(Optional ByVal NumChan As Integer = -1) As Boolean
         If NumChan = -1 Then NumChan = CurrentChannel
 
         If IsNothing(Track(NumChan)) Then

@@ -80,6 +80,8 @@ Partial Public Class Frm_Main
         SplashLoading.UpdateState(40, "Lancement du gestionnaire d'évènements...")
         EventsManager = New clsEventManager
 
+        ServerSystem = New clsSocketManager
+
     End Sub
 
 #End Region

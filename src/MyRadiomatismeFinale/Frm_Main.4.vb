@@ -45,6 +45,7 @@ Partial Public Class Frm_Main
 
                 ' Protection du son
                 cbAudioProtection.Checked = CBool(Config("AudioProtection"))
+                cbPlaylistLaunchOnDblClick.Checked = CBool(Config("PlaylistLaunchOnDoubleClick"))
 
                 ' Vérifs de cohérence
                 If Config("PlaylistFontSize") < 7 Then Config("PlaylistFontSize") = 7
@@ -258,10 +259,10 @@ Partial Public Class Frm_Main
     End Sub
 
     ' Gèle l'écran quand la fenêtre principale est redimensionnée
-    Private Sub Frm_Main_ResizeBegin()
+    Private Sub Frm_Main_ResizeBegin() Handles Me.ResizeBegin
         Me.SuspendLayout()
     End Sub
-    Private Sub Frm_Main_ResizeEnd()
+    Private Sub Frm_Main_ResizeEnd() Handles Me.ResizeEnd
         Me.ResumeLayout()
     End Sub
 #End Region

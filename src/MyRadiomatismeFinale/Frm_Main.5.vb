@@ -121,8 +121,8 @@ Namespace MyRadiomatismeFinale
                 ' Si article dans la playlist, calculer le temps de fade restant comparé à la fin de l'article dans la playlist et non au dernier fade out
                 If Not IsNothing(.Row) Then
                     ' The difference between the two byte positions in cells 15 and 14 is
-                    ' converted to whole seconds on the current channel.
-                    clsAudio.Stopper(.Channel, 0, CInt(Bass.BASS_ChannelBytes2Seconds(.Channel, .Row.Cells(15).Value - .Row.Cells(14).Value)))
+                    ' converted to milliseconds on the current channel.
+                    clsAudio.Stopper(.Channel, 0, CInt(Bass.BASS_ChannelBytes2Seconds(.Channel, .Row.Cells(15).Value - .Row.Cells(14).Value) * 1000))
                 Else
                     clsAudio.Stopper(.Channel, 0, 250)
                 End If
@@ -205,7 +205,7 @@ Namespace MyRadiomatismeFinale
                 ' the total travels as user state. With 10 files, the third one shows "Ajout du
                 ' fichier 3 sur 10...".
                 BgwAddToListFiles.ReportProgress(i1 + 1, limit)
-                Me.Invoke(New AddToPlaylistDelegate(AddressOf AddToPlaylist), New Object() {tempArr(i1), False})
+                Me.Invoke(New AddToPlaylistDelegate(AddressOf Add_To_List), New Object() {tempArr(i1), False})
             Next
         End Sub
 
@@ -252,7 +252,7 @@ Namespace MyRadiomatismeFinale
             FlagsAddFlux = True
             ' The playlist is a UI control, so the stream is added through Invoke on the UI
             ' thread.
-            Me.Invoke(New AddFluxToPlaylistDelegate(AddressOf AddFluxToPlaylist), New Object() {x.address, False, Playlist, x.length})
+            Me.Invoke(New AddFluxToPlaylistDelegate(AddressOf Add_To_List), New Object() {x.address, False, Playlist, x.length})
         End Sub
         Private Sub Button_Remove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Remove.Click
             RemoveSelectedFromList(Playlist)
@@ -492,7 +492,6 @@ Namespace MyRadiomatismeFinale
                 Exit Sub
             End If
             Config("ConstraintRepeatTitle") = sender.Value
-            clsAudio.MusicProtectionEnabled = Config("ConstraintRepeatTitle")
         End Sub
 
         Private Sub nudConstraintAlbum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudConstraintAlbum.ValueChanged
@@ -500,7 +499,6 @@ Namespace MyRadiomatismeFinale
                 Exit Sub
             End If
             Config("ConstraintRepeatAlbum") = sender.Value
-            clsAudio.MusicProtectionEnabled = Config("ConstraintRepeatAlbum")
         End Sub
 
         Private Sub nudConstraintArtist_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudConstraintArtist.ValueChanged
@@ -508,7 +506,6 @@ Namespace MyRadiomatismeFinale
                 Exit Sub
             End If
             Config("ConstraintRepeatArtist") = sender.Value
-            clsAudio.MusicProtectionEnabled = Config("ConstraintRepeatArtist")
         End Sub
 
     End Class

@@ -39,11 +39,24 @@ Partial Public Class Frm_Main
     'Requise par le Concepteur Windows Form
     Private components As System.ComponentModel.IContainer
 
+#Region "Fields"
+
+    ''' <summary>
+    ''' Every field below is Friend, so any code in the same assembly can reach these controls, not
+    ''' only this form. Each is also WithEvents, so a Handles clause in any part of this class binds
+    ''' to it. Assigning a new control to one of these fields moves those handlers from the old
+    ''' control to the new one.
+    ''' </summary>
     Friend WithEvents Playlist As System.Windows.Forms.DataGridView
     Friend WithEvents BtLoop As System.Windows.Forms.PictureBox
     Friend WithEvents BtSound As System.Windows.Forms.PictureBox
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents Label35 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' Value is a Decimal, so integer use needs a conversion. It is bounded by Minimum and Maximum,
+    ''' and assigning a value outside that range throws ArgumentOutOfRangeException, so a stored
+    ''' setting must fit the range before it is loaded here.
+    ''' </summary>
     Friend WithEvents NUDMaxFilesInPlaylist As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label42 As System.Windows.Forms.Label
     Friend WithEvents Label38 As System.Windows.Forms.Label
@@ -58,6 +71,11 @@ Partial Public Class Frm_Main
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents Label37 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' CheckedChanged fires whenever Checked changes, including assignments from code. Restoring
+    ''' saved settings into this box, cbAudioProtection, cbPlaylistLaunchOnDblClick or
+    ''' cbMustClearOnRotationChange therefore runs their handlers as well.
+    ''' </summary>
     Friend WithEvents cbMustRestartOnRotationChange As System.Windows.Forms.CheckBox
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents cbAudioProtection As System.Windows.Forms.CheckBox
@@ -106,6 +124,8 @@ Partial Public Class Frm_Main
     Friend WithEvents DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle
     Friend WithEvents DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle
     Friend WithEvents Panel_TopInfos As System.Windows.Forms.Panel
+
+#End Region
     Friend WithEvents pb_Progress As MyRadiomatismeFinale.Controls.MRMProgressBar
     Friend WithEvents Playlist_Playtime As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Playlist_idRow As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -124,6 +124,11 @@ Module modBroadcast
             temp_BrInfos.Password = Access.VerifyValue(reader("ServerPassword"))
             temp_BrInfos.MountPoint = Access.VerifyValue(reader("ServerMountPoint"))
             temp_BrInfos.StationName = Access.VerifyValue(reader("StationName"))
+            temp_BrInfos.StationWebsite = Access.VerifyValue(reader("StationWebsite"))
+            temp_BrInfos.StationGenre = Access.VerifyValue(reader("StationGenre"))
+            temp_BrInfos.IRC = Access.VerifyValue(reader("StationIRC"))
+            temp_BrInfos.ICQ = Access.VerifyValue(reader("StationICQ"))
+            temp_BrInfos.AIM = Access.VerifyValue(reader("StationAIM"))
             temp_BrInfos.RecupStats = Access.VerifyValue(reader("RecupStats"))
             temp_BrInfos.StatsPseudo = Access.VerifyValue(reader("ServerStatsPseudo"))
             temp_BrInfos.StatsPassword = Access.VerifyValue(reader("ServerStatsPassword"))
@@ -225,6 +230,25 @@ Module modBroadcast
                 Exit For
             End If
         Next
+    End Sub
+#End Region
+
+#Region "Evènements des diffuseurs"
+    ''' <summary>
+    ''' Relie les évènements du diffuseur aux gestionnaires de la fenêtre principale.
+    ''' </summary>
+    Public Sub ConnectEvents(ByVal TheBroadcaster As clsBroadcast)
+        AddHandler TheBroadcaster.Connected, AddressOf Frm_Main.BroadcastManager_Connected
+        AddHandler TheBroadcaster.Disconnected, AddressOf Frm_Main.BroadcastManager_Disconnected
+        AddHandler TheBroadcaster.TryToConnect, AddressOf Frm_Main.BroadcastManager_TryToConnect
+        AddHandler TheBroadcaster.StatsUpdated, AddressOf Frm_Main.BroadcastManager_StatsUpdated
+    End Sub
+
+    Public Sub RemoveEvents(ByVal TheBroadcaster As clsBroadcast)
+        RemoveHandler TheBroadcaster.Connected, AddressOf Frm_Main.BroadcastManager_Connected
+        RemoveHandler TheBroadcaster.Disconnected, AddressOf Frm_Main.BroadcastManager_Disconnected
+        RemoveHandler TheBroadcaster.TryToConnect, AddressOf Frm_Main.BroadcastManager_TryToConnect
+        RemoveHandler TheBroadcaster.StatsUpdated, AddressOf Frm_Main.BroadcastManager_StatsUpdated
     End Sub
 #End Region
 

@@ -1,0 +1,6 @@
+#!/usr/bin/env bash
+# Builds the program and runs the tests under a virtual display (Xvfb).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all LANG=fr_FR.UTF-8
+xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/Tests.vbproj "$@"
