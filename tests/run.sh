@@ -2,5 +2,5 @@
 # Builds the program and runs the tests under a virtual display (Xvfb).
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all LANG=fr_FR.UTF-8
+export MONO_IOMAP=all LANG=fr_FR.UTF-8 DOTNET_CLI_UI_LANGUAGE=en
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/Tests.vbproj "$@"

@@ -68,6 +68,8 @@ Public Class clsAccess
     End Function
 
     Public Function ComplexQuery(ByVal QueryString As String, Optional ByRef NombreValeursRetournees As Long = 0) As Object
+        ' The command and the flags are fields shared by the UI thread, the timers and the workers.
+        SyncLock Me
         VerifyExecuted = False
         _LastError = Nothing
 
@@ -127,6 +129,7 @@ Public Class clsAccess
         If VerifyExecuted AndAlso FoundInsertCreateOrUpdateCommand Then
             ComplexQuery = True
         End If
+        End SyncLock
     End Function
 
     Private QueryParameters() As Object

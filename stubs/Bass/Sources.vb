@@ -109,51 +109,37 @@ Namespace Un4seen.Bass
         End Sub
     End Class
 
-    ''' <summary>MP3 through NLayer. NLayer's own seeking is unreliable, so the file is decoded forward as far
-    ''' as needed into 16-bit chunks kept in memory; a position already decoded is read back exactly.</summary>
+    ''' <summary>MP3 through NLayer. After a jump it seeks 4 frames early, so that the decoder has its previous
+    ''' frames (bit reservoir, overlap) when it reaches the wanted sample.</summary>
     Friend Class Mp3Source
         Inherits AudioSource
-        Private Const ChunkBits = 16
-        Private ReadOnly mf As NLayer.MpegFile
-        Private ReadOnly chunks As New List(Of Short())
-        Private ReadOnly tmp As Single()
-        Private decoded As Long
+        Private ReadOnly mf As NLayer.MpegFile, skip As Single()
+        Private cur As Long
 
         Public Sub New(path As String)
             mf = New NLayer.MpegFile(path)
             Rate = mf.SampleRate : Chans = mf.Channels
             Frames = mf.Length \ (Chans * 4)
-            tmp = New Single(1152 * Chans * 4 - 1) {}
-        End Sub
-
-        Private Sub Fill(upTo As Long)
-            While decoded < upTo
-                Dim n = mf.ReadSamples(tmp, 0, tmp.Length)
-                If n <= 0 Then Frames = decoded : Exit While
-                Dim idx = decoded * Chans
-                For i = 0 To n - 1
-                    If (idx >> ChunkBits) = chunks.Count Then chunks.Add(New Short((1 << ChunkBits) - 1) {})
-                    chunks(CInt(idx >> ChunkBits))(CInt(idx And ((1 << ChunkBits) - 1))) = CShort(Math.Max(-32768, Math.Min(32767, Math.Round(tmp(i) * 32768))))
-                    idx += 1
-                Next
-                decoded += n \ Chans
-            End While
+            skip = New Single(1152 * Chans - 1) {}
         End Sub
 
         Public Overrides Function Read(pos As Long, buf As Single(), count As Integer) As Integer
-            Fill(Math.Min(Frames, pos + count))
-            Dim n = CInt(Math.Max(0, Math.Min(count, decoded - pos)))
-            Dim idx = pos * Chans
-            For i = 0 To n * Chans - 1
-                buf(i) = chunks(CInt(idx >> ChunkBits))(CInt(idx And ((1 << ChunkBits) - 1))) / 32768.0F
-                idx += 1
-            Next
+            If pos < cur OrElse pos - cur > 8 * 1152 Then
+                mf.Position = Math.Max(0, pos - 4 * 1152) * Chans * 4
+                cur = mf.Position \ (Chans * 4)
+            End If
+            While cur < pos
+                Dim k = mf.ReadSamples(skip, 0, CInt(Math.Min(1152, pos - cur)) * Chans) \ Chans
+                If k <= 0 Then Return 0
+                cur += k
+            End While
+            Dim n = mf.ReadSamples(buf, 0, count * Chans) \ Chans
+            cur += n
             Return n
         End Function
 
         Public Overrides Sub Dispose()
             mf.Dispose()
-            chunks.Clear()
         End Sub
     End Class
 
