@@ -68,6 +68,11 @@ Public Module TestEnvironment
         Return False
     End Function
 
+    ''' <summary>Clicks a control of the program (its Click handlers run on the UI thread).</summary>
+    Public Sub ClickOn(ByVal c As Control)
+        OnUi(Sub() c.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty}))
+    End Sub
+
     ''' <summary>Writes a 16-bit stereo 44.1 kHz WAV file: a sine of the given amplitude, with silence before and after.</summary>
     Public Function MakeWav(ByVal path As String, ByVal seconds As Double, Optional ByVal amplitude As Double = 0.5, Optional ByVal silence As Double = 0) As String
         Dim total As Integer = CInt((seconds + 2 * silence) * 44100)

@@ -114,7 +114,7 @@ Module modPlaylist
                 ' DoEvents lets the label repaint before the silence detection, which blocks.
                 Application.DoEvents()
             End If
-            If bFlux = False Then clsAudio.DetectCuePoints(Chan, startP, endP)
+            If bFlux = False Then clsAudio.DetectCuePoints(Chan, startP, endP) Else startP = 0 : endP = 0
 
             cells(0) = "00:00:00" 'Initialisation du paramètre durée
             cells(1) = -1
@@ -205,7 +205,7 @@ Module modPlaylist
         'Lancement de la lecture auto (s'il y a lieu)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
             If Frm_Main.Playlist.Rows.Count > 1 Then 'S'il y a plus d'un struc dans la playlist
-                If Not Frm_Main.Playlist.Rows(0).Cells(2).Value.Contains("\") Then 'Si c'est un fichier audio
+                If Not Frm_Main.Playlist.Rows(0).Cells(2).Value.Contains(IO.Path.DirectorySeparatorChar) Then 'Si c'est un fichier audio
                     clsAudio.PlayNext(Nothing, -1, False, False)
                 End If
             End If
@@ -379,7 +379,7 @@ Module modPlaylist
         Access.ComplexQuery("UPDATE mrm_musiques SET inPlaylist = True WHERE IDMus = " & Values(0), 0)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
             If List.Rows.Count > 1 Then 'S'il y a plus d'un struc dans la playlist
-                If Not List.Rows(0).Cells(2).Value.Contains("\") Then 'Si c'est un fichier audio
+                If Not List.Rows(0).Cells(2).Value.Contains(IO.Path.DirectorySeparatorChar) Then 'Si c'est un fichier audio
                     clsAudio.PlayNext(Nothing, -1, False, False)
                 End If
             End If

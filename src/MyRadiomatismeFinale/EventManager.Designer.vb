@@ -200,6 +200,7 @@ Partial Class EventManager
         '
         'cbType
         '
+        Me.cbType.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbType.Items.AddRange(New Object() {"Ajouter des fichiers à la playlist", "Changer de rotation"})
         Me.cbType.Location = New System.Drawing.Point(570, 7)
@@ -217,6 +218,7 @@ Partial Class EventManager
         '
         'pnlFiles
         '
+        Me.pnlFiles.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnlFiles.Controls.Add(Me.lbFiles)
         Me.pnlFiles.Controls.Add(Me.BtAddFiles)
         Me.pnlFiles.Controls.Add(Me.BtDelFile)
@@ -229,6 +231,7 @@ Partial Class EventManager
         '
         'lbFiles
         '
+        Me.lbFiles.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lbFiles.HorizontalScrollbar = True
         Me.lbFiles.IntegralHeight = False
         Me.lbFiles.Location = New System.Drawing.Point(0, 0)
@@ -238,6 +241,7 @@ Partial Class EventManager
         '
         'BtAddFiles
         '
+        Me.BtAddFiles.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtAddFiles.Location = New System.Drawing.Point(255, 0)
         Me.BtAddFiles.Name = "BtAddFiles"
         Me.BtAddFiles.Size = New System.Drawing.Size(85, 25)
@@ -246,6 +250,7 @@ Partial Class EventManager
         '
         'BtDelFile
         '
+        Me.BtDelFile.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtDelFile.Location = New System.Drawing.Point(255, 30)
         Me.BtDelFile.Name = "BtDelFile"
         Me.BtDelFile.Size = New System.Drawing.Size(85, 25)
@@ -254,6 +259,7 @@ Partial Class EventManager
         '
         'chkPlayNow
         '
+        Me.chkPlayNow.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkPlayNow.AutoSize = True
         Me.chkPlayNow.Location = New System.Drawing.Point(0, 116)
         Me.chkPlayNow.Name = "chkPlayNow"
@@ -262,6 +268,7 @@ Partial Class EventManager
         '
         'chkTop
         '
+        Me.chkTop.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkTop.AutoSize = True
         Me.chkTop.Location = New System.Drawing.Point(0, 140)
         Me.chkTop.Name = "chkTop"
@@ -270,6 +277,7 @@ Partial Class EventManager
         '
         'pnlRotation
         '
+        Me.pnlRotation.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnlRotation.Controls.Add(Me.Label5)
         Me.pnlRotation.Controls.Add(Me.cbRotation)
         Me.pnlRotation.Location = New System.Drawing.Point(570, 60)
@@ -287,6 +295,7 @@ Partial Class EventManager
         '
         'cbRotation
         '
+        Me.cbRotation.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cbRotation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbRotation.Location = New System.Drawing.Point(110, 0)
         Me.cbRotation.Name = "cbRotation"

@@ -7,7 +7,7 @@ Namespace MyRadiomatismeFinale
 Public Class EventManager
 
     Dim currentID As String = Nothing
-    Dim reader As OleDb.OleDbDataReader
+    Dim isLoading As Boolean
 
     ''' <summary>
     ''' Affiche l'évènement tel que clsEvent l'a lu. Un évènement hebdomadaire prend l'heure de son
@@ -25,7 +25,7 @@ Public Class EventManager
             dtpDay.Value = ev.DateOnce
             dtpHour.Value = ev.DateOnce
         ElseIf ev.Hours.Count > 0 Then
-            dtpHour.Value = CDate(ev.Hours.First.Value(0))
+            dtpHour.Value = Today.Add(TimeSpan.Parse(ev.Hours.First.Value(0)))
         End If
         nudPriority.Value = ev.Priority
 
@@ -99,13 +99,19 @@ Public Class EventManager
             cbRotation.Items.Add(l(1))
         Next
 
-        reader = Access.ParameterQuery("SELECT DISTINCT IDEvent, Nom FROM mrm_events WHERE ShowInEditor = ?", True)
+        ' Une ligne est sélectionnée avant d'être remplie : l'évènement affiché n'est choisi qu'une
+        ' fois toutes les lignes ajoutées.
+        isLoading = True
+        Dim reader As OleDb.OleDbDataReader = Access.ParameterQuery("SELECT DISTINCT IDEvent, Nom FROM mrm_events WHERE ShowInEditor = ?", True)
         Do While Not IsNothing(reader) AndAlso reader.Read
             dgvListEvents.Rows.Add(reader(0), reader(1))
         Loop
+        isLoading = False
+        dgvListEvents_SelectionChanged(Nothing, Nothing)
     End Sub
 
     Private Sub dgvListEvents_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvListEvents.SelectionChanged
+        If isLoading Then Exit Sub
         ' L'évènement quitté est enregistré avant d'afficher le suivant.
         If currentID <> Nothing Then SaveEvent(currentID)
         currentID = Nothing
@@ -133,8 +139,11 @@ Public Class EventManager
 
         Dim ID As String = Hex(Now.Ticks)
         SaveEvent(ID)
+        isLoading = True
         dgvListEvents.Rows.Add(ID, txtName.Text)
+        isLoading = False
         dgvListEvents.CurrentCell = dgvListEvents.Rows(dgvListEvents.Rows.Count - 1).Cells(1)
+        currentID = ID
     End Sub
 
     Private Sub BtDelEvent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtDelEvent.Click

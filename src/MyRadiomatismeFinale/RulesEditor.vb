@@ -7,7 +7,6 @@ Public Class RulesEditor
 
     Dim al As ArrayList
     Dim currentID As Integer = -1
-    Dim reader As OleDb.OleDbDataReader
 
     ''' <summary>
     ''' Recharge les listes et les règles proposées à l'ajout, puis sélectionne la liste nommée.
@@ -18,7 +17,7 @@ Public Class RulesEditor
         cbInsert.Items.Clear()
         cbInsert.Items.AddRange(New Object() {"Add(MusicFromDatabase)", "Add(JingleFromDatabase)", "StopRotation()"})
 
-        reader = Access.ComplexQuery("SELECT Nom FROM mrm_categories ORDER BY Nom")
+        Dim reader As OleDb.OleDbDataReader = Access.ComplexQuery("SELECT Nom FROM mrm_categories ORDER BY Nom")
         Do While Not IsNothing(reader) AndAlso reader.Read
             cbInsert.Items.Add("Add(" & reader(0) & ")")
         Loop

@@ -69,7 +69,7 @@ Partial Module modAudio
         _Delay.DelaySeconds = Config("DelayTime")
         _Delay.Feedback = Config("DelayFeedback") / 10000
         _Delay.WetDry = Config("DelayDryWet") / 10000
-        If Not Config("DelayEnabled") Then _Delay.Stop()
+        If Not CBool(Config("DelayEnabled")) Then _Delay.Stop()
     End Sub
 
     Public Sub RemoveDelay()

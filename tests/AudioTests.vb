@@ -1,0 +1,93 @@
+''' <summary>Playback from the playlist, as the main window drives it (real time, short WAV files).</summary>
+Public Class AudioTests
+
+    Private ReadOnly Main As Frm_Main = Program()
+    Private ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "mrm-audio-" & Guid.NewGuid.ToString("N"))).FullName
+
+    Public Sub New()
+        ' Nothing playing, nothing armed, an empty playlist.
+        OnUi(Sub()
+                 If clsAudio.isLoop Then clsAudio.SetLoop()
+                 If clsAudio.mustStopAtEnd Then clsAudio.SetMustStopAtEnd()
+                 If Not IsNothing(clsAudio(clsAudio.CurrentChannel)) Then clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel)
+                 Main.Playlist.Rows.Clear()
+                 Main.PlayedFiles.Rows.Clear()
+             End Sub)
+    End Sub
+
+    Private Function AddWav(ByVal name As String, ByVal seconds As Double) As String
+        Dim path As String = MakeWav(IO.Path.Combine(Folder, name & ".wav"), seconds, 0.5, 0.5)
+        OnUi(Sub() Add_To_List(path, False))
+        Return path
+    End Function
+
+    Private Function Current() As String
+        Return CStr(Main.Invoke(Function() Main.Lbl_CurrentTitle.Text))
+    End Function
+
+    <Fact>
+    Public Sub AddedTrackHasItsLengthTagsAndTrimmedSilence()
+        Dim path As String = MakeWav(IO.Path.Combine(Folder, "morceau.wav"), 3, 0.5, 0.5)
+        Using f As TagLib.File = TagLib.File.Create(path)
+            f.Tag.Title = "Un titre" : f.Tag.Performers = {"Un artiste"}
+            f.Save()
+        End Using
+        OnUi(Sub() Add_To_List(path, False))
+
+        Dim row As DataGridViewRow = Main.Playlist.Rows(0)
+        Assert.Equal("Un artiste", row.Cells(3).Value)
+        Assert.Equal("Un titre", row.Cells(4).Value)
+        Assert.InRange(CLng(row.Cells(16).Value), 4L * 176400 - 4, 4L * 176400 + 4096)
+        Assert.InRange(CLng(row.Cells(12).Value), 70000L, 90000L)
+        Assert.InRange(CLng(row.Cells(15).Value), 3.5 * 176400 - 20000, 3.5 * 176400 + 20000)
+    End Sub
+
+    <Fact>
+    Public Sub AMissingFileIsRefused()
+        OnUi(Sub() Add_To_List(IO.Path.Combine(Folder, "absent.wav"), False))
+        Assert.Equal(0, Main.Playlist.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PlayedTrackHandsOverToTheNextAtItsMixPoint()
+        AddWav("Premier - Un", 1.5)
+        AddWav("Second - Deux", 1.5)
+        ClickOn(Main.Btn_Play)
+        Assert.StartsWith("Premier", Current())
+        Assert.Equal(1, Main.Playlist.Rows.Count)
+
+        ' The second starts one second before the first's end, while the first fades out.
+        Assert.True(WaitFor(Function() Main.Lbl_CurrentTitle.Text.StartsWith("Second"), 5000))
+        Assert.Equal(0, Main.Playlist.Rows.Count)
+        Assert.Equal(2, Main.PlayedFiles.Rows.Count)
+        Assert.True(WaitFor(Function() Not clsAudio.isPlaying(), 6000))
+    End Sub
+
+    <Fact>
+    Public Sub StopAfterThisTrackKeepsTheNextInThePlaylist()
+        AddWav("Premier - Un", 1)
+        AddWav("Second - Deux", 1)
+        ClickOn(Main.Btn_Play)
+        ClickOn(Main.BtStop)
+        Assert.True(clsAudio.mustStopAtEnd)
+
+        Assert.True(WaitFor(Function() Not clsAudio.isPlaying(), 6000))
+        Threading.Thread.Sleep(1500)
+        Assert.False(clsAudio.isPlaying())
+        Assert.Equal(1, Main.Playlist.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoopReplaysTheSameTrack()
+        AddWav("Boucle - Un", 1)
+        AddWav("Second - Deux", 1)
+        ClickOn(Main.Btn_Play)
+        ClickOn(Main.BtLoop)
+        Dim first As Integer = CInt(Main.Invoke(Function() clsAudio(clsAudio.CurrentChannel).Channel))
+
+        Assert.True(WaitFor(Function() clsAudio(clsAudio.CurrentChannel).Channel <> first, 5000))
+        Assert.StartsWith("Boucle", Current())
+        Assert.Equal(1, Main.Playlist.Rows.Count)
+    End Sub
+
+End Class

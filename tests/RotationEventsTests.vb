@@ -1,0 +1,78 @@
+Imports System.Reflection
+
+''' <summary>
+''' The rotation rules editor and the scheduled events editor, opened as the program opens them,
+''' and what the rotation engine and the events manager then do with what they saved.
+''' </summary>
+Public Class RotationEventsTests
+
+    ''' <summary>Clicks one of the main window's module buttons (PictureBoxN_Click).</summary>
+    Private Shared Sub OpenModule(ByVal main As Frm_Main, ByVal handler As String)
+        main.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function RowsOf(ByVal main As Frm_Main, ByVal path As String) As Integer
+        Return main.Playlist.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(2).Value) = path)
+    End Function
+
+    <Fact>
+    Public Sub ListAndRuleMadeInTheEditorFillThePlaylist()
+        Dim main As Frm_Main = Program()
+        Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)
+        OnUi(Sub()
+                 Access.ParameterQuery("INSERT INTO mrm_categories (Nom, Couleur) VALUES (?, -1)", "Catégorie rotation")
+                 Access.ParameterQuery("INSERT INTO mrm_musiques (Fichier, Artiste, Titre, Album, IDCategorie, LastPlayed, EndPos) " &
+                                       "SELECT ?, '', 'Titre', '', IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, "Catégorie rotation")
+                 main.Playlist.Rows.Clear()
+
+                 OpenModule(main, "PictureBox2_Click")
+                 RRules.BtRotationEditor.PerformClick()
+                 REditor.txtListName.Text = "Rotation éditée"
+                 REditor.BtNewList.PerformClick()
+                 REditor.cbInsert.SelectedItem = "Add(Catégorie rotation)"
+                 REditor.BtInsert.PerformClick()
+                 REditor.BtSave.PerformClick()
+             End Sub)
+        Try
+            OnUi(Sub()
+                     Assert.Equal({"Add(Catégorie rotation)"}, RotationRule.GetRules("Rotation éditée"))
+                     ' "Appliquer" in the main window runs the list now.
+                     main.cbRules.SelectedItem = "Rotation éditée"
+                     main.Button1.PerformClick()
+                 End Sub)
+            Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 15000), "The rule's track was not added to the playlist.")
+        Finally
+            ' Back to the grid's rotation (none) and an empty playlist.
+            OnUi(Sub()
+                     main.Button1.PerformClick()
+                     main.Playlist.Rows.Clear()
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventSavedInTheEditorFiresOnceAtItsTime()
+        Dim main As Frm_Main = Program()
+        Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)
+        Dim fireAt As Date = Now.AddSeconds(3)
+        OnUi(Sub()
+                 main.Playlist.Rows.Clear()
+                 OpenModule(main, "PictureBox4_Click")
+                 With EventsMngr
+                     .BtNewEvent.PerformClick()
+                     .txtName.Text = "Evènement testé"
+                     .dtpDay.Value = fireAt
+                     .dtpHour.Value = fireAt
+                     .lbFiles.Items.Add(wav)
+                     .BtSave.PerformClick()
+                 End With
+             End Sub)
+        Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 10000), "The event did not add its file.")
+        Threading.Thread.Sleep(2000)
+        OnUi(Sub()
+                 Assert.Equal(1, RowsOf(main, wav))
+                 main.Playlist.Rows.Clear()
+             End Sub)
+    End Sub
+
+End Class
