@@ -53,16 +53,9 @@ Partial Class EventManager
         Me.pnlFiles.SuspendLayout()
         Me.pnlRotation.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'Label1
-        '
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(7, 10)
-        Me.Label1.Name = "Label1"
         Me.Label1.Text = "Evènements horaires"
-        '
-        'dgvListEvents
-        '
         Me.dgvListEvents.AllowUserToAddRows = False
         Me.dgvListEvents.AllowUserToDeleteRows = False
         Me.dgvListEvents.AllowUserToResizeRows = False
@@ -74,150 +67,78 @@ Partial Class EventManager
         Me.dgvListEvents.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColID, Me.ColNom})
         Me.dgvListEvents.Location = New System.Drawing.Point(10, 28)
         Me.dgvListEvents.MultiSelect = False
-        Me.dgvListEvents.Name = "dgvListEvents"
         Me.dgvListEvents.ReadOnly = True
         Me.dgvListEvents.RowHeadersVisible = False
         Me.dgvListEvents.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvListEvents.Size = New System.Drawing.Size(230, 163)
         Me.dgvListEvents.TabIndex = 0
-        '
-        'ColID
-        '
         Me.ColID.HeaderText = "IDEvent"
-        Me.ColID.Name = "ColID"
         Me.ColID.Visible = False
-        '
-        'ColNom
-        '
         Me.ColNom.HeaderText = "Nom"
-        Me.ColNom.Name = "ColNom"
-        '
-        'BtNewEvent
-        '
         Me.BtNewEvent.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtNewEvent.Location = New System.Drawing.Point(10, 196)
-        Me.BtNewEvent.Name = "BtNewEvent"
         Me.BtNewEvent.Size = New System.Drawing.Size(113, 25)
         Me.BtNewEvent.TabIndex = 1
         Me.BtNewEvent.Text = "Nouvel évènement"
-        '
-        'BtDelEvent
-        '
         Me.BtDelEvent.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtDelEvent.Location = New System.Drawing.Point(127, 196)
-        Me.BtDelEvent.Name = "BtDelEvent"
         Me.BtDelEvent.Size = New System.Drawing.Size(113, 25)
         Me.BtDelEvent.TabIndex = 2
         Me.BtDelEvent.Text = "Supprimer"
-        '
-        'Label2
-        '
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(250, 10)
-        Me.Label2.Name = "Label2"
         Me.Label2.Text = "Nom :"
-        '
-        'txtName
-        '
         Me.txtName.Location = New System.Drawing.Point(300, 7)
-        Me.txtName.Name = "txtName"
         Me.txtName.Size = New System.Drawing.Size(250, 20)
         Me.txtName.TabIndex = 3
-        '
-        'rbOnce
-        '
         Me.rbOnce.AutoSize = True
         Me.rbOnce.Location = New System.Drawing.Point(253, 36)
-        Me.rbOnce.Name = "rbOnce"
         Me.rbOnce.TabIndex = 4
         Me.rbOnce.Text = "Une seule fois, le"
-        '
-        'dtpDay
-        '
         Me.dtpDay.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpDay.Location = New System.Drawing.Point(380, 34)
-        Me.dtpDay.Name = "dtpDay"
         Me.dtpDay.Size = New System.Drawing.Size(100, 20)
         Me.dtpDay.TabIndex = 5
-        '
-        'rbWeekly
-        '
         Me.rbWeekly.AutoSize = True
         Me.rbWeekly.Location = New System.Drawing.Point(253, 62)
-        Me.rbWeekly.Name = "rbWeekly"
         Me.rbWeekly.TabIndex = 6
         Me.rbWeekly.Text = "Chaque semaine, le"
-        '
-        'clbDays
-        '
         Me.clbDays.CheckOnClick = True
         Me.clbDays.IntegralHeight = False
         Me.clbDays.Items.AddRange(New Object() {"lundi", "mardi", "mercredi", "jeudi", "vendredi", "samedi", "dimanche"})
         Me.clbDays.Location = New System.Drawing.Point(272, 84)
-        Me.clbDays.Name = "clbDays"
         Me.clbDays.Size = New System.Drawing.Size(120, 110)
         Me.clbDays.TabIndex = 7
-        '
-        'Label3
-        '
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(410, 88)
-        Me.Label3.Name = "Label3"
         Me.Label3.Text = "à"
-        '
-        'dtpHour
-        '
         Me.dtpHour.CustomFormat = "HH:mm:ss"
         Me.dtpHour.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpHour.Location = New System.Drawing.Point(430, 84)
-        Me.dtpHour.Name = "dtpHour"
         Me.dtpHour.ShowUpDown = True
         Me.dtpHour.Size = New System.Drawing.Size(80, 20)
         Me.dtpHour.TabIndex = 8
-        '
-        'Label4
-        '
         Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(410, 118)
-        Me.Label4.Name = "Label4"
         Me.Label4.Text = "Priorité :"
-        '
-        'nudPriority
-        '
         Me.nudPriority.Location = New System.Drawing.Point(465, 115)
-        Me.nudPriority.Name = "nudPriority"
         Me.nudPriority.Size = New System.Drawing.Size(45, 20)
         Me.nudPriority.TabIndex = 9
-        '
-        'BtSave
-        '
         Me.BtSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtSave.Location = New System.Drawing.Point(410, 196)
-        Me.BtSave.Name = "BtSave"
         Me.BtSave.Size = New System.Drawing.Size(140, 25)
         Me.BtSave.TabIndex = 10
         Me.BtSave.Text = "Enregistrer l'évènement"
-        '
-        'cbType
-        '
         Me.cbType.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cbType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbType.Items.AddRange(New Object() {"Ajouter des fichiers à la playlist", "Changer de rotation"})
         Me.cbType.Location = New System.Drawing.Point(570, 7)
-        Me.cbType.Name = "cbType"
         Me.cbType.Size = New System.Drawing.Size(340, 21)
         Me.cbType.TabIndex = 11
-        '
-        'chkClear
-        '
         Me.chkClear.AutoSize = True
         Me.chkClear.Location = New System.Drawing.Point(570, 36)
-        Me.chkClear.Name = "chkClear"
         Me.chkClear.TabIndex = 12
         Me.chkClear.Text = "Vider la playlist avant"
-        '
-        'pnlFiles
-        '
         Me.pnlFiles.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnlFiles.Controls.Add(Me.lbFiles)
         Me.pnlFiles.Controls.Add(Me.BtAddFiles)
@@ -225,85 +146,49 @@ Partial Class EventManager
         Me.pnlFiles.Controls.Add(Me.chkPlayNow)
         Me.pnlFiles.Controls.Add(Me.chkTop)
         Me.pnlFiles.Location = New System.Drawing.Point(570, 60)
-        Me.pnlFiles.Name = "pnlFiles"
         Me.pnlFiles.Size = New System.Drawing.Size(340, 165)
         Me.pnlFiles.TabIndex = 13
-        '
-        'lbFiles
-        '
         Me.lbFiles.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lbFiles.HorizontalScrollbar = True
         Me.lbFiles.IntegralHeight = False
         Me.lbFiles.Location = New System.Drawing.Point(0, 0)
-        Me.lbFiles.Name = "lbFiles"
         Me.lbFiles.Size = New System.Drawing.Size(250, 110)
         Me.lbFiles.TabIndex = 0
-        '
-        'BtAddFiles
-        '
         Me.BtAddFiles.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtAddFiles.Location = New System.Drawing.Point(255, 0)
-        Me.BtAddFiles.Name = "BtAddFiles"
         Me.BtAddFiles.Size = New System.Drawing.Size(85, 25)
         Me.BtAddFiles.TabIndex = 1
         Me.BtAddFiles.Text = "Fichiers..."
-        '
-        'BtDelFile
-        '
         Me.BtDelFile.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtDelFile.Location = New System.Drawing.Point(255, 30)
-        Me.BtDelFile.Name = "BtDelFile"
         Me.BtDelFile.Size = New System.Drawing.Size(85, 25)
         Me.BtDelFile.TabIndex = 2
         Me.BtDelFile.Text = "Retirer"
-        '
-        'chkPlayNow
-        '
         Me.chkPlayNow.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkPlayNow.AutoSize = True
         Me.chkPlayNow.Location = New System.Drawing.Point(0, 116)
-        Me.chkPlayNow.Name = "chkPlayNow"
         Me.chkPlayNow.TabIndex = 3
         Me.chkPlayNow.Text = "Lancer le premier fichier immédiatement"
-        '
-        'chkTop
-        '
         Me.chkTop.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkTop.AutoSize = True
         Me.chkTop.Location = New System.Drawing.Point(0, 140)
-        Me.chkTop.Name = "chkTop"
         Me.chkTop.TabIndex = 4
         Me.chkTop.Text = "Insérer en haut de la playlist"
-        '
-        'pnlRotation
-        '
         Me.pnlRotation.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnlRotation.Controls.Add(Me.Label5)
         Me.pnlRotation.Controls.Add(Me.cbRotation)
         Me.pnlRotation.Location = New System.Drawing.Point(570, 60)
-        Me.pnlRotation.Name = "pnlRotation"
         Me.pnlRotation.Size = New System.Drawing.Size(340, 165)
         Me.pnlRotation.TabIndex = 14
         Me.pnlRotation.Visible = False
-        '
-        'Label5
-        '
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(0, 4)
-        Me.Label5.Name = "Label5"
         Me.Label5.Text = "Nouvelle rotation :"
-        '
-        'cbRotation
-        '
         Me.cbRotation.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cbRotation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbRotation.Location = New System.Drawing.Point(110, 0)
-        Me.cbRotation.Name = "cbRotation"
         Me.cbRotation.Size = New System.Drawing.Size(230, 21)
         Me.cbRotation.TabIndex = 0
-        '
-        'EventManager
-        '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(133, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(140, Byte), Integer))

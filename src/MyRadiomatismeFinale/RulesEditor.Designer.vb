@@ -36,143 +36,80 @@ Partial Class RulesEditor
         Me.BtSave = New System.Windows.Forms.Button
         Me.BtClose = New System.Windows.Forms.Button
         Me.SuspendLayout()
-        '
-        'Label1
-        '
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(7, 10)
-        Me.Label1.Name = "Label1"
         Me.Label1.Text = "Listes de rotation"
-        '
-        'lbLists
-        '
         Me.lbLists.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lbLists.IntegralHeight = False
         Me.lbLists.Location = New System.Drawing.Point(10, 28)
-        Me.lbLists.Name = "lbLists"
         Me.lbLists.Size = New System.Drawing.Size(200, 106)
         Me.lbLists.TabIndex = 0
-        '
-        'txtListName
-        '
         Me.txtListName.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.txtListName.Location = New System.Drawing.Point(10, 140)
-        Me.txtListName.Name = "txtListName"
         Me.txtListName.Size = New System.Drawing.Size(200, 20)
         Me.txtListName.TabIndex = 1
-        '
-        'BtNewList
-        '
         Me.BtNewList.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtNewList.Location = New System.Drawing.Point(10, 166)
-        Me.BtNewList.Name = "BtNewList"
         Me.BtNewList.Size = New System.Drawing.Size(98, 25)
         Me.BtNewList.TabIndex = 2
         Me.BtNewList.Text = "Nouvelle liste"
-        '
-        'BtRenameList
-        '
         Me.BtRenameList.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtRenameList.Location = New System.Drawing.Point(112, 166)
-        Me.BtRenameList.Name = "BtRenameList"
         Me.BtRenameList.Size = New System.Drawing.Size(98, 25)
         Me.BtRenameList.TabIndex = 3
         Me.BtRenameList.Text = "Renommer"
-        '
-        'BtDelList
-        '
         Me.BtDelList.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtDelList.Location = New System.Drawing.Point(10, 196)
-        Me.BtDelList.Name = "BtDelList"
         Me.BtDelList.Size = New System.Drawing.Size(98, 25)
         Me.BtDelList.TabIndex = 4
         Me.BtDelList.Text = "Supprimer"
-        '
-        'BtColor
-        '
         Me.BtColor.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtColor.Location = New System.Drawing.Point(112, 196)
-        Me.BtColor.Name = "BtColor"
         Me.BtColor.Size = New System.Drawing.Size(98, 25)
         Me.BtColor.TabIndex = 5
         Me.BtColor.Text = "Couleur..."
-        '
-        'Label2
-        '
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(217, 10)
-        Me.Label2.Name = "Label2"
         Me.Label2.Text = "Règles de la liste, dans l'ordre (une par ligne)"
-        '
-        'txtRules
-        '
         Me.txtRules.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtRules.Location = New System.Drawing.Point(220, 28)
         Me.txtRules.Multiline = True
-        Me.txtRules.Name = "txtRules"
         Me.txtRules.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.txtRules.Size = New System.Drawing.Size(480, 193)
         Me.txtRules.TabIndex = 6
         Me.txtRules.WordWrap = False
-        '
-        'Label3
-        '
         Me.Label3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(707, 10)
-        Me.Label3.Name = "Label3"
         Me.Label3.Text = "Règle à ajouter"
-        '
-        'cbInsert
-        '
         Me.cbInsert.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cbInsert.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbInsert.Location = New System.Drawing.Point(710, 28)
-        Me.cbInsert.Name = "cbInsert"
         Me.cbInsert.Size = New System.Drawing.Size(200, 21)
         Me.cbInsert.TabIndex = 7
-        '
-        'BtInsert
-        '
         Me.BtInsert.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtInsert.Location = New System.Drawing.Point(710, 55)
-        Me.BtInsert.Name = "BtInsert"
         Me.BtInsert.Size = New System.Drawing.Size(98, 25)
         Me.BtInsert.TabIndex = 8
         Me.BtInsert.Text = "Ajouter"
-        '
-        'BtAddFile
-        '
         Me.BtAddFile.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtAddFile.Location = New System.Drawing.Point(812, 55)
-        Me.BtAddFile.Name = "BtAddFile"
         Me.BtAddFile.Size = New System.Drawing.Size(98, 25)
         Me.BtAddFile.TabIndex = 9
         Me.BtAddFile.Text = "Fichiers..."
-        '
-        'BtSave
-        '
         Me.BtSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtSave.Location = New System.Drawing.Point(710, 166)
-        Me.BtSave.Name = "BtSave"
         Me.BtSave.Size = New System.Drawing.Size(200, 25)
         Me.BtSave.TabIndex = 10
         Me.BtSave.Text = "Enregistrer les règles"
-        '
-        'BtClose
-        '
         Me.BtClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtClose.Location = New System.Drawing.Point(710, 196)
-        Me.BtClose.Name = "BtClose"
         Me.BtClose.Size = New System.Drawing.Size(200, 25)
         Me.BtClose.TabIndex = 11
         Me.BtClose.Text = "Retour à la grille de rotation"
-        '
-        'RulesEditor
-        '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(133, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(140, Byte), Integer))
