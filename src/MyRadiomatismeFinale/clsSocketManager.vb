@@ -79,8 +79,12 @@ Public Class clsSocketManager
             Case "CURRENTTITLE"
                 socket.Send(encoding.GetBytes("CURRENTTITLE" & vbLf & LabelCurrentTitle.Text))
             Case "ADDTOPLAYLIST"
-                Add_To_List(splitData(1).ToString, False, Frm_Main.Playlist, -1, 0, Nothing)
-                clsAudio.PlayNext(Playlist.Rows(0), -1, False, False)
+                ' Frm_Main's default instance is per thread, so the file is added and played on the
+                ' thread of the window this server was created for.
+                Playlist.Invoke(Sub()
+                                    Add_To_List(splitData(1).ToString, False, Playlist, -1, 0, Nothing)
+                                    clsAudio.PlayNext(Playlist.Rows(0), -1, False, False)
+                                End Sub)
                 socket.Send(encoding.GetBytes("ADDTOPLAYLIST" & vbLf & True))
             Case Else
                 MsgBox(strData)
