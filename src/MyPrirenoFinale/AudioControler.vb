@@ -146,9 +146,7 @@ Public Class AudioControler
 		If Config("DelayEnabled") = False Then
 			_Delay.Stop()
 		Else
-			With clsAudio(clsAudio.CurrentChannel)
-				InitializeDelay(.Channel)
-			End With
+			InitializeDelay(ChannelMix)
 		End If
 	End Sub
 

@@ -158,14 +158,13 @@ INSERT INTO mrm_config VALUES ('ConstraintRepeatTitle', '1');
 INSERT INTO mrm_config VALUES ('ConstraintRepeatArtist', '4');
 INSERT INTO mrm_config VALUES ('ConstraintRepeatAlbum', '4');
 -- Keys AudioControler reads with no fallback and no code writes: the designer defaults of the
--- bound controls. DelayDryWet is the key read, DelayWetDry the one written. DelayTime is
+-- bound controls. DelayTime is
 -- written the way the program stores it under its French culture (CStr(0.1D) = "0,1"): it is
 -- also read with a plain conversion (modAudio InitializeDelay).
 INSERT INTO mrm_config VALUES ('DelayEnabled', 'False');
 INSERT INTO mrm_config VALUES ('DelayTime', '0,1');
 INSERT INTO mrm_config VALUES ('DelayFeedback', '3000');
 INSERT INTO mrm_config VALUES ('DelayDryWet', '4000');
-INSERT INTO mrm_config VALUES ('DelayWetDry', '4000');
 INSERT INTO mrm_config VALUES ('ReverbIsActive', 'False');
 INSERT INTO mrm_config VALUES ('ReverbMix', '0');
 INSERT INTO mrm_config VALUES ('ReverbTime', '1');
