@@ -90,6 +90,7 @@ Public Class clsBroadcastInformations
         End If
 
         Me.Messages.Clear()
+        Me.MessagesFormated.Clear()
 
         ' tmpArray is added to both lists, so they share the same sub-array object rather than
         ' holding a copy.
@@ -162,7 +163,7 @@ Public Class clsBroadcastInformations
     Private Function FormatMessage(ByVal Message As String) As String
 
         ' Morceau en cours
-        If (Not clsAudio(clsAudio.CurrentChannel).Row Is Nothing) AndAlso (Not clsAudio(clsAudio.CurrentChannel).Row.Cells(9).Value) Then
+        If (Not clsAudio(clsAudio.CurrentChannel) Is Nothing) AndAlso (Not clsAudio(clsAudio.CurrentChannel).Row Is Nothing) AndAlso (Not clsAudio(clsAudio.CurrentChannel).Row.Cells(9).Value) Then
             ' Mots-clefs
             If Message.IndexOf("%Current:") >= 0 Then
                 ' Keywords are replaced only when the current channel has a row whose cell 9 is

@@ -94,7 +94,7 @@ Public Class clsBroadcast
         StreamInformations = Infos
         Me.Channel = Channel
         ' Les évènements sont renvoyés sur le fil qui crée le diffuseur (celui de l'interface)
-        Context = If(SynchronizationContext.Current, New SynchronizationContext)
+        Context = SynchronizationContext.Current
         StreamMessages = New clsBroadcastInformations(Me)
 
         If StreamInformations.AutomaticConnection Then StartBroadcast(Channel, False)
@@ -200,7 +200,8 @@ Public Class clsBroadcast
             Dim Expected As String
 
             ' SHOUTcast : les sources se connectent sur le port suivant celui des auditeurs
-            Client = New TcpClient(.Server, IIf(.Type = BROADCAST_SERVER.BROADCAST_ICECAST, .Port, .Port + 1))
+            Client = New TcpClient
+            Client.Connect(.Server, If(.Type = BROADCAST_SERVER.BROADCAST_ICECAST, .Port, .Port + 1))
             If .Type = BROADCAST_SERVER.BROADCAST_ICECAST Then
                 Send("PUT " & .MountPoint & " HTTP/1.1" & vbCrLf & "Host: " & .Server & ":" & .Port & vbCrLf & _
                      "Authorization: Basic " & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("source:" & .Password)) & vbCrLf & _
@@ -216,7 +217,7 @@ Public Class clsBroadcast
             If .Type = BROADCAST_SERVER.BROADCAST_SHOUTCAST Then Send(Headers & vbCrLf)
 
             Dim Start As New ProcessStartInfo("ffmpeg", "-loglevel error -f s16le -ar 44100 -ac 2 -i pipe:0 -ar " & .Frequency & _
-                                              " -ac " & IIf(.StereoMode = BROADCAST_AUDIO_MODE.MODE_MONO, 1, 2) & " -b:a " & .Bitrate & "k " & Codecs(.Format) & " pipe:1")
+                                              " -ac " & IIf(.StereoMode = BROADCAST_AUDIO_MODE.MODE_MONO, 1, 2) & " -b:a " & .Bitrate & "k " & Codecs(.Format) & " -flush_packets 1 pipe:1")
             Start.UseShellExecute = False
             Start.RedirectStandardInput = True
             Start.RedirectStandardOutput = True
@@ -242,9 +243,9 @@ Public Class clsBroadcast
         Try
             Do
                 ' 44100 trames de 4 octets par seconde
-                Length = Math.Min(Clock.ElapsedMilliseconds * 441 \ 10 * 4 - Sent, Buffer.Length)
+                Length = Math.Min(4 * (Clock.ElapsedMilliseconds * 441 \ 10) - Sent, Buffer.Length)
                 Array.Clear(Buffer, 0, Length)
-                Bass.BASS_ChannelGetData(IIf(Channel = 0, ChannelMix, Channel), Buffer, Length)
+                Bass.BASS_ChannelGetData(If(Channel = 0, ChannelMix, Channel), Buffer, Length)
                 Input.Write(Buffer, 0, Length)
                 Input.Flush()
                 Sent += Length
@@ -272,8 +273,7 @@ Public Class clsBroadcast
     End Sub
 
     Private Sub OnDisconnected(ByVal State As Object)
-        ActiveStats(False)
-        If Not _isStarted Then Release()
+        If _isStarted Then ActiveStats(False) Else Release()
         RaiseEvent Disconnected(StreamInformations.ID)
     End Sub
 
@@ -293,11 +293,10 @@ Public Class clsBroadcast
     Public Sub UpdateTitle(ByVal Title As String, ByVal Url As String)
         If Not _isActive Then Exit Sub
         With StreamInformations
-            Dim Query As String = "mode=updinfo&song=" & Uri.EscapeDataString(Title) & IIf(Url Is Nothing, "", "&url=" & Uri.EscapeDataString(Url & ""))
             If .Type = BROADCAST_SERVER.BROADCAST_ICECAST Then
-                Request("/admin/metadata?mount=" & Uri.EscapeDataString(.MountPoint) & "&" & Query, "source", .Password)
+                Request("/admin/metadata?mount=" & Uri.EscapeDataString(.MountPoint) & "&mode=updinfo&song=" & Uri.EscapeDataString(Title), "source", .Password)
             Else
-                Request("/admin.cgi?pass=" & Uri.EscapeDataString(.Password) & "&" & Query, "admin", .Password)
+                Request("/admin.cgi?pass=" & Uri.EscapeDataString(.Password) & "&mode=updinfo&song=" & Uri.EscapeDataString(Title), "admin", .Password)
             End If
         End With
     End Sub

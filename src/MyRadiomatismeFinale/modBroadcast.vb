@@ -56,15 +56,15 @@ Module modBroadcast
                             ' The stats timer may not exist yet, so it is checked for Nothing
                             ' before Enabled is read.
                             If (Not CType(BroadcasterCollection(s1), clsBroadcast)._timerRecupStats Is Nothing AndAlso CType(BroadcasterCollection(s1), clsBroadcast)._timerRecupStats.Enabled) Then
-                                Broadcaster.dgv_diffuseurs.Rows.Add(s1, My.Resources.Diff_On, reader("Nom"), "0/0")
+                                AddRow(s1, My.Resources.Diff_On, reader("Nom"), "0/0")
                             Else
-                                Broadcaster.dgv_diffuseurs.Rows.Add(s1, My.Resources.Diff_On, reader("Nom"), "Inactif")
+                                AddRow(s1, My.Resources.Diff_On, reader("Nom"), "Inactif")
                             End If
                         Else
-                            Broadcaster.dgv_diffuseurs.Rows.Add(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
+                            AddRow(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
                         End If
                     Else
-                        Broadcaster.dgv_diffuseurs.Rows.Add(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
+                        AddRow(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
                         ' The row was already added just above, so False keeps this call from
                         ' adding a second row for the same ID.
                         AddBroadcasterToList(s1, False)
@@ -148,7 +148,7 @@ Module modBroadcast
             If AddToList Then
                 If Not IsNothing(Broadcaster) Then
                     ' A newly listed broadcaster starts shown as off with 0/0 listeners.
-                    Broadcaster.dgv_diffuseurs.Rows.Add(ID, My.Resources.Diff_Off, reader("Nom"), "0/0")
+                    AddRow(ID, My.Resources.Diff_Off, reader("Nom"), "0/0")
                 End If
             End If
         End If
@@ -202,6 +202,15 @@ Module modBroadcast
 #End Region
 
 #Region "Mises à jour des interfaces graphiques"
+    ''' <summary>
+    ''' Adds a grid row whose cells are filled before it is added, so the selection that the first
+    ''' row brings already reads its ID (Mono's Rows.Add(values) fills them afterwards).
+    ''' </summary>
+    Private Sub AddRow(ByVal ParamArray Values() As Object)
+        Dim Row As New DataGridViewRow
+        Row.CreateCells(Broadcaster.dgv_diffuseurs, Values)
+        Broadcaster.dgv_diffuseurs.Rows.Add(Row)
+    End Sub
     ''' <summary>
     ''' Sets the state image in column 1 for the first row with this ID. An unknown ID changes
     ''' nothing.

@@ -212,6 +212,7 @@ Partial Public NotInheritable Class Bass
     ' A decode channel gives its next decoded bytes (and moves on); another channel the bytes at its position.
     Public Shared Function BASS_ChannelGetData(handle As Integer, buffer As Byte(), length As Integer) As Integer
         Return [On](handle, -1, Function(c)
+            If c.IsMixer AndAlso buffer IsNot Nothing Then Return MixerGetData(c, buffer, length)
             If c.Src Is Nothing OrElse buffer Is Nothing Then Fail(BASSError.BASS_ERROR_NOTAVAIL) : Return -1
             Dim n = Consume(c, Math.Min(length And &HFFFFFFF, buffer.Length) \ c.Block)
             If n = 0 Then Return -1
