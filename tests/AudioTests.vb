@@ -43,6 +43,13 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub AQuietPassageInsideATrackIsNotItsEnd()
+        Dim path As String = MakeWav(IO.Path.Combine(Folder, "pause.wav"), 3, 0.5, 0, 0.6)
+        OnUi(Sub() Add_To_List(path, False))
+        Assert.InRange(CLng(Main.Playlist.Rows(0).Cells(15).Value), 3L * 176400 - 20000, 3L * 176400)
+    End Sub
+
+    <Fact>
     Public Sub AMissingFileIsRefused()
         OnUi(Sub() Add_To_List(IO.Path.Combine(Folder, "absent.wav"), False))
         Assert.Equal(0, Main.Playlist.Rows.Count)

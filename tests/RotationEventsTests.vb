@@ -42,10 +42,11 @@ Public Class RotationEventsTests
                  End Sub)
             Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 15000), "The rule's track was not added to the playlist.")
         Finally
-            ' Back to the grid's rotation (none) and an empty playlist.
+            ' Back to the grid's rotation (none), an empty playlist and the playlist tab.
             OnUi(Sub()
                      main.Button1.PerformClick()
                      main.Playlist.Rows.Clear()
+                     ShowTab(1)
                  End Sub)
         End Try
     End Sub
@@ -72,6 +73,7 @@ Public Class RotationEventsTests
         OnUi(Sub()
                  Assert.Equal(1, RowsOf(main, wav))
                  main.Playlist.Rows.Clear()
+                 ShowTab(1)
              End Sub)
     End Sub
 

@@ -73,8 +73,11 @@ Public Module TestEnvironment
         OnUi(Sub() c.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty}))
     End Sub
 
-    ''' <summary>Writes a 16-bit stereo 44.1 kHz WAV file: a sine of the given amplitude, with silence before and after.</summary>
-    Public Function MakeWav(ByVal path As String, ByVal seconds As Double, Optional ByVal amplitude As Double = 0.5, Optional ByVal silence As Double = 0) As String
+    ''' <summary>
+    ''' Writes a 16-bit stereo 44.1 kHz WAV file: a sine of the given amplitude, with silence before
+    ''' and after, and a silent gap of the given length in its middle.
+    ''' </summary>
+    Public Function MakeWav(ByVal path As String, ByVal seconds As Double, Optional ByVal amplitude As Double = 0.5, Optional ByVal silence As Double = 0, Optional ByVal gap As Double = 0) As String
         Dim total As Integer = CInt((seconds + 2 * silence) * 44100)
         Using w As New IO.BinaryWriter(IO.File.Create(path))
             w.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + total * 4) : w.Write(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
@@ -82,7 +85,8 @@ Public Module TestEnvironment
             w.Write(Text.Encoding.ASCII.GetBytes("data")) : w.Write(total * 4)
             For i As Integer = 0 To total - 1
                 Dim t As Double = i / 44100 - silence
-                Dim v As Short = If(t >= 0 AndAlso t < seconds, CShort(amplitude * 32767 * Math.Sin(2 * Math.PI * 440 * t)), 0S)
+                Dim sound As Boolean = t >= 0 AndAlso t < seconds AndAlso Math.Abs(t - seconds / 2) >= gap / 2
+                Dim v As Short = If(sound, CShort(amplitude * 32767 * Math.Sin(2 * Math.PI * 440 * t)), 0S)
                 w.Write(v) : w.Write(v)
             Next
         End Using

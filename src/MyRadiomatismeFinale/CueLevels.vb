@@ -55,8 +55,10 @@ Public Class CueLevels
                     aboveFound = True
                 End If
             Else
-                'We ran into the beginning of the last peak
+                'We ran into the beginning of the last peak: the quiet part before it was not the end
                 aboveFound = False
+                ' (the level read past the end, -1, is no peak)
+                If Bass.BASS_ChannelIsActive(Channel) = BASSActive.BASS_ACTIVE_PLAYING Then RetVar = Bass.BASS_ChannelGetLength(Channel)
             End If
             Application.DoEvents()
         End While
