@@ -5,14 +5,8 @@ Public Class AudioTests
     Private ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "mrm-audio-" & Guid.NewGuid.ToString("N"))).FullName
 
     Public Sub New()
-        ' Nothing playing, nothing armed, an empty playlist.
-        OnUi(Sub()
-                 If clsAudio.isLoop Then clsAudio.SetLoop()
-                 If clsAudio.mustStopAtEnd Then clsAudio.SetMustStopAtEnd()
-                 If Not IsNothing(clsAudio(clsAudio.CurrentChannel)) Then clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel)
-                 Main.Playlist.Rows.Clear()
-                 Main.PlayedFiles.Rows.Clear()
-             End Sub)
+        Silence()
+        OnUi(Sub() Main.PlayedFiles.Rows.Clear())
     End Sub
 
     Private Function AddWav(ByVal name As String, ByVal seconds As Double) As String
@@ -57,14 +51,14 @@ Public Class AudioTests
 
     <Fact>
     Public Sub PlayedTrackHandsOverToTheNextAtItsMixPoint()
-        AddWav("Premier - Un", 1.5)
+        AddWav("Premier - Un", 3)
         AddWav("Second - Deux", 1.5)
         ClickOn(Main.Btn_Play)
         Assert.StartsWith("Premier", Current())
         Assert.Equal(1, Main.Playlist.Rows.Count)
 
         ' The second starts one second before the first's end, while the first fades out.
-        Assert.True(WaitFor(Function() Main.Lbl_CurrentTitle.Text.StartsWith("Second"), 5000))
+        Assert.True(WaitFor(Function() Main.Lbl_CurrentTitle.Text.StartsWith("Second"), 6000))
         Assert.Equal(0, Main.Playlist.Rows.Count)
         Assert.Equal(2, Main.PlayedFiles.Rows.Count)
         Assert.True(WaitFor(Function() Not clsAudio.isPlaying(), 6000))
@@ -72,7 +66,7 @@ Public Class AudioTests
 
     <Fact>
     Public Sub StopAfterThisTrackKeepsTheNextInThePlaylist()
-        AddWav("Premier - Un", 1)
+        AddWav("Premier - Un", 2)
         AddWav("Second - Deux", 1)
         ClickOn(Main.Btn_Play)
         ClickOn(Main.BtStop)

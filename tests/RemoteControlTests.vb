@@ -6,6 +6,10 @@ Public Class RemoteControlTests
 
     Private ReadOnly Main As Frm_Main = Program()
 
+    Public Sub New()
+        Silence()
+    End Sub
+
     Private Shared Function Send(ByVal command As String) As String
         Using client As New TcpClient("127.0.0.1", 4330)
             Dim data As Byte() = Text.Encoding.ASCII.GetBytes(command)
@@ -22,12 +26,10 @@ Public Class RemoteControlTests
         Assert.Equal("ADDTOPLAYLIST" & vbLf & "True", Send("ADDTOPLAYLIST" & vbLf & path & vbLf))
         Assert.True(WaitFor(Function() Main.Lbl_CurrentTitle.Text = "Distant - Titre"))
         Assert.Equal("CURRENTTITLE" & vbLf & "Distant - Titre", Send("CURRENTTITLE" & vbLf))
-        OnUi(Sub() clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel))
     End Sub
 
     <Fact>
     Public Sub AnUnknownCommandLeavesThePlaylistAsItWas()
-        OnUi(Sub() Main.Playlist.Rows.Clear())
         Using client As New TcpClient("127.0.0.1", 4330)
             Dim data As Byte() = Text.Encoding.ASCII.GetBytes("PLAYNOW" & vbLf & "/tmp/rien.wav" & vbLf)
             client.GetStream().Write(data, 0, data.Length)

@@ -68,6 +68,20 @@ Public Module TestEnvironment
         Return False
     End Function
 
+    ''' <summary>
+    ''' Stops what plays as a double-click on Stop does (so dead-air protection waits), and empties
+    ''' the playlist: each test starts with nothing on air.
+    ''' </summary>
+    Public Sub Silence()
+        OnUi(Sub()
+                 If clsAudio.isLoop Then clsAudio.SetLoop()
+                 If clsAudio.mustStopAtEnd Then clsAudio.SetMustStopAtEnd()
+                 If Not IsNothing(clsAudio(clsAudio.CurrentChannel)) Then clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel)
+                 clsAudio.StoppedManualy = True
+                 Program().Playlist.Rows.Clear()
+             End Sub)
+    End Sub
+
     ''' <summary>Clicks a control of the program (its Click handlers run on the UI thread).</summary>
     Public Sub ClickOn(ByVal c As Control)
         OnUi(Sub() c.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty}))

@@ -190,8 +190,9 @@ Module modPlaylist
                 List.Rows.Insert(Position, cells)
             End If
             List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).DefaultCellStyle.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Regular, GraphicsUnit.Pixel)
-            ' The row height is the font size plus 8 pixels; a size of 14 gives 22.
-            List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).Height = CInt(Config("PlaylistFontSize") + 8)
+            ' The row height is the font size plus 10 pixels (Mono draws no text in a lower row); a
+            ' size of 14 gives 24.
+            List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).Height = CInt(Config("PlaylistFontSize") + 10)
             ' cells(9) is set to False above, so for rows added here the artist and title columns
             ' are always bold.
             If Not cells(9) Then  'RO à False par défaut
@@ -366,7 +367,7 @@ Module modPlaylist
                 List.Rows(Position).DefaultCellStyle.BackColor = rowColor
             End If
             List.Rows(List.RowCount - 1).DefaultCellStyle.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Regular, GraphicsUnit.Pixel)
-            List.Rows(List.RowCount - 1).Height = CInt(Config("PlaylistFontSize") + 8)
+            List.Rows(List.RowCount - 1).Height = CInt(Config("PlaylistFontSize") + 10)
             If Not cells(9) Then  'RO à False par défaut
                 List.Rows(List.RowCount - 1).Cells(3).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)
                 List.Rows(List.RowCount - 1).Cells(4).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)

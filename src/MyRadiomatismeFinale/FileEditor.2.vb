@@ -18,6 +18,9 @@ Partial Public Class FileEditor
         GetCategories()
 
         If Not IsNothing(Rows) Then
+            ' maj holds back SelectionChanged while the rows are added: the grid may select a row
+            ' before its values are set. The selection is loaded once, after the loop.
+            maj = True
             For Each r As DataGridViewRow In Rows
                 ' A 19-cell source row carries one extra leading column, so its cells 1 to 17 are
                 ' copied. Any other row is copied from cell 0 to 16. Either way, the 17 values
@@ -60,6 +63,8 @@ Partial Public Class FileEditor
                     r.Cells(16).Value)
                 End If
             Next
+            maj = False
+            If ListFiles.SelectedRows.Count > 0 Then SelectionChanged()
         End If
 
         ' The category cannot be edited when the tracks come from a playlist.

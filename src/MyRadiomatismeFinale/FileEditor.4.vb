@@ -115,7 +115,8 @@ Partial Public Class FileEditor
     End Sub
 
     Private Sub ListFiles_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListFiles.SelectionChanged
-        If maj Then Exit Sub
+        ' Disposing the editor empties the grid, which changes the selection: nothing is left to load.
+        If maj Or Disposing Then Exit Sub
         Me.SelectionChanged()
     End Sub
 

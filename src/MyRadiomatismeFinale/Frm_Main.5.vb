@@ -460,15 +460,15 @@ Namespace MyRadiomatismeFinale
             Config("PlaylistFontSize") = sender.Value
             For i = 0 To Playlist.Rows.Count - 1
                 With Playlist.Rows(i)
-                    ' Font sizes are in pixels, and the row height is the size plus 8, so size 12
-                    ' gives 20-pixel rows.
+                    ' Font sizes are in pixels, and the row height is the size plus 10, so size 12
+                    ' gives 22-pixel rows.
                     .DefaultCellStyle.Font = New Font(FontFamily.GenericSerif, sender.Value, FontStyle.Regular, GraphicsUnit.Pixel)
                     ' Cells 3 and 4 are set in bold only when cell 9 is false.
                     If Not .Cells(9).Value Then
                         .Cells(3).Style.Font = New Font(FontFamily.GenericSerif, sender.Value, FontStyle.Bold, GraphicsUnit.Pixel)
                         .Cells(4).Style.Font = New Font(FontFamily.GenericSerif, sender.Value, FontStyle.Bold, GraphicsUnit.Pixel)
                     End If
-                    .Height = sender.Value + 8
+                    .Height = sender.Value + 10
                 End With
                 ' DoEvents runs after each row so the window keeps repainting during long lists.
                 Application.DoEvents()
@@ -481,7 +481,7 @@ Namespace MyRadiomatismeFinale
                         .Cells(3).Style.Font = New Font(FontFamily.GenericSerif, sender.Value, FontStyle.Bold, GraphicsUnit.Pixel)
                         .Cells(4).Style.Font = New Font(FontFamily.GenericSerif, sender.Value, FontStyle.Bold, GraphicsUnit.Pixel)
                     End If
-                    .Height = sender.Value + 8
+                    .Height = sender.Value + 10
                 End With
                 Application.DoEvents()
             Next
