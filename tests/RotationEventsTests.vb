@@ -6,6 +6,10 @@ Imports System.Reflection
 ''' </summary>
 Public Class RotationEventsTests
 
+    Public Sub New()
+        Silence()
+    End Sub
+
     ''' <summary>Clicks one of the main window's module buttons (PictureBoxN_Click).</summary>
     Private Shared Sub OpenModule(ByVal main As Frm_Main, ByVal handler As String)
         main.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
@@ -19,25 +23,27 @@ Public Class RotationEventsTests
     Public Sub ListAndRuleMadeInTheEditorFillThePlaylist()
         Dim main As Frm_Main = Program()
         Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)
+        Dim cat As String = "Catégorie " & IO.Path.GetFileNameWithoutExtension(wav)
+        Dim list As String = "Rotation " & IO.Path.GetFileNameWithoutExtension(wav)
         OnUi(Sub()
-                 Access.ParameterQuery("INSERT INTO mrm_categories (Nom, Couleur) VALUES (?, -1)", "Catégorie rotation")
+                 Access.ParameterQuery("INSERT INTO mrm_categories (Nom, Couleur) VALUES (?, -1)", cat)
                  Access.ParameterQuery("INSERT INTO mrm_musiques (Fichier, Artiste, Titre, Album, IDCategorie, LastPlayed, EndPos) " &
-                                       "SELECT ?, '', 'Titre', '', IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, "Catégorie rotation")
+                                       "SELECT ?, '', 'Titre', '', IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, cat)
                  main.Playlist.Rows.Clear()
 
                  OpenModule(main, "PictureBox2_Click")
                  RRules.BtRotationEditor.PerformClick()
-                 REditor.txtListName.Text = "Rotation éditée"
+                 REditor.txtListName.Text = list
                  REditor.BtNewList.PerformClick()
-                 REditor.cbInsert.SelectedItem = "Add(Catégorie rotation)"
+                 REditor.cbInsert.SelectedItem = "Add(" & cat & ")"
                  REditor.BtInsert.PerformClick()
                  REditor.BtSave.PerformClick()
              End Sub)
         Try
             OnUi(Sub()
-                     Assert.Equal({"Add(Catégorie rotation)"}, RotationRule.GetRules("Rotation éditée"))
+                     Assert.Equal({"Add(" & cat & ")"}, RotationRule.GetRules(list))
                      ' "Appliquer" in the main window runs the list now.
-                     main.cbRules.SelectedItem = "Rotation éditée"
+                     main.cbRules.SelectedItem = list
                      main.Button1.PerformClick()
                  End Sub)
             Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 15000), "The rule's track was not added to the playlist.")

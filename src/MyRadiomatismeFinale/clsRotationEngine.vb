@@ -453,12 +453,12 @@ Public Class clsRotationEngine
 
             Case "Add"
 
-                ' "X:\" marks a drive-letter path and "\\" a network path.
+                ' "X:\" marks a drive-letter path, "\\" a network path and "/" a Linux path.
                 If strFile.Length >= 3 AndAlso strFile.Substring(1, 2) = ":\" Then
 
                     Add_To_List(strFile, False, Nothing, -1, -1, Nothing)
 
-                ElseIf strFile.StartsWith("\\") Then
+                ElseIf strFile.StartsWith("\\") OrElse strFile.StartsWith("/") Then
                     Add_To_List(strFile, False, Nothing, -1, -1, Nothing)
 
                 ElseIf strFile.StartsWith("http://") Then
