@@ -7,6 +7,10 @@ Imports System.Reflection
 ''' </summary>
 Public Class BroadcastTests
 
+    Public Sub New()
+        Silence()
+    End Sub
+
     Private Function IcecastPort() As Integer
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "mrm-icecast", "port")
         Assert.True(IO.File.Exists(file), "icecast2 is not running: start it with tests/icecast.sh start")

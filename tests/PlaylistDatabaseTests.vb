@@ -46,11 +46,14 @@ Public Class PlaylistDatabaseTests
                                 Dim sw As Stopwatch = Stopwatch.StartNew()
                                 Do Until done OrElse sw.ElapsedMilliseconds > 20000
                                     Thread.Sleep(100)
-                                    main.Invoke(Sub()
-                                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                                        If f IsNot last AndAlso f.Modal AndAlso f.Visible Then act(f) : last = f : done = True : Exit For
-                                                    Next
-                                                End Sub)
+                                    Dim found As Form = Nothing
+                                    main.Invoke(Sub() found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot last AndAlso f.Modal AndAlso f.Visible))
+                                    If found IsNot Nothing Then
+                                        ' Let the window finish opening (Mono's file dialog fills its lists) before answering.
+                                        Thread.Sleep(500)
+                                        main.Invoke(Sub() act(found))
+                                        last = found : done = True
+                                    End If
                                 Loop
                             Next
                         End Sub)

@@ -69,11 +69,14 @@ Public Module TestEnvironment
     End Function
 
     ''' <summary>
-    ''' Stops what plays as a double-click on Stop does (so dead-air protection waits), and empties
-    ''' the playlist: each test starts with nothing on air.
+    ''' Closes a dialog a failed test left open, stops what plays as a double-click on Stop does (so
+    ''' dead-air protection waits), and empties the playlist: each test starts with nothing on air.
     ''' </summary>
     Public Sub Silence()
         OnUi(Sub()
+                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
+                     f.Close()
+                 Next
                  If clsAudio.isLoop Then clsAudio.SetLoop()
                  If clsAudio.mustStopAtEnd Then clsAudio.SetMustStopAtEnd()
                  If Not IsNothing(clsAudio(clsAudio.CurrentChannel)) Then clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel)
