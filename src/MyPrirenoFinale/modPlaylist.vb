@@ -206,7 +206,7 @@ Module modPlaylist
         'Lancement de la lecture auto (s'il y a lieu)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
             If Frm_Main.Playlist.Rows.Count > 1 Then 'S'il y a plus d'un struc dans la playlist
-                If Not Frm_Main.Playlist.Rows(0).Cells(2).Value.Contains(IO.Path.DirectorySeparatorChar) Then 'Si c'est un fichier audio
+                If Not IO.Path.IsPathRooted(Frm_Main.Playlist.Rows(0).Cells(2).Value) Then 'Si c'est un fichier audio
                     clsAudio.PlayNext(Nothing, -1, False, False)
                 End If
             End If
@@ -380,7 +380,7 @@ Module modPlaylist
         Access.ComplexQuery("UPDATE mrm_musiques SET inPlaylist = True WHERE IDMus = " & Values(0), 0)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
             If List.Rows.Count > 1 Then 'S'il y a plus d'un struc dans la playlist
-                If Not List.Rows(0).Cells(2).Value.Contains(IO.Path.DirectorySeparatorChar) Then 'Si c'est un fichier audio
+                If Not IO.Path.IsPathRooted(List.Rows(0).Cells(2).Value) Then 'Si c'est un fichier audio
                     clsAudio.PlayNext(Nothing, -1, False, False)
                 End If
             End If
