@@ -200,7 +200,7 @@ Public Class BroadcastTests
         Try
             OnUi(Sub()
                      ' The editor is the program's default instance, as the broadcaster panel opens it
-                     Dim editor As Frm_BroadcasterMessages = CallByName(GetType(Frm_Main).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), "Frm_BroadcasterMessages", CallType.Get)
+                     Dim editor As Frm_BroadcasterMessages = DefaultInstance("Frm_BroadcasterMessages")
                      editor.LoadMessagesEditor(id)
                      With editor
                          .dgvMessages.Rows.Add("Second message", 30)

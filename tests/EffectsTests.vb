@@ -5,10 +5,6 @@ Imports Un4seen.Bass
 Public Class EffectsTests
 
     ''' <summary>Raises a control's event as the user would, through its protected On... method.</summary>
-    Private Shared Sub Raise(ByVal ctrl As Control, ByVal onEvent As String)
-        ctrl.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Opens the sound processing module by clicking its icon.</summary>
     Private Shared Function OpenModule(ByVal main As Frm_Main) As AudioControler
         Raise(main.PictureBox6, "OnClick")

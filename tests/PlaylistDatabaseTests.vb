@@ -69,11 +69,6 @@ Public Class PlaylistDatabaseTests
         f.Controls.OfType(Of Button).First(Function(b) b.Text = text).PerformClick()
     End Sub
 
-    ''' <summary>Raises a control's protected OnXxx event method, as Windows Forms does.</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     Private Shared Sub Drop(ByVal c As Control, ByVal ParamArray paths() As String)
         Raise(c, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub

@@ -66,11 +66,11 @@ Public Class RemoteControlTests
     Public Sub AResizeOfTheMainWindowIsHeldUntilItEnds()
         Dim width As Integer = Main.Panel_TopInfos.Width
         OnUi(Sub()
-                 GetType(Form).GetMethod("OnResizeBegin", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Main, {EventArgs.Empty})
+                 Raise(Main, "OnResizeBegin")
                  Main.Width += 60
              End Sub)
         Assert.Equal(width, Main.Panel_TopInfos.Width)
-        OnUi(Sub() GetType(Form).GetMethod("OnResizeEnd", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Main, {EventArgs.Empty}))
+        Raise(Main, "OnResizeEnd")
         Assert.Equal(width + 60, Main.Panel_TopInfos.Width)
         OnUi(Sub() Main.Width -= 60)
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The rotation rules editor and the scheduled events editor, opened as the program opens them,
 ''' and what the rotation engine and the events manager then do with what they saved.
@@ -8,11 +6,6 @@ Public Class RotationEventsTests
 
     Public Sub New()
         Silence()
-    End Sub
-
-    ''' <summary>Clicks one of the main window's module buttons (PictureBoxN_Click).</summary>
-    Private Shared Sub OpenModule(ByVal main As Frm_Main, ByVal handler As String)
-        main.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
     End Sub
 
     Private Shared Function RowsOf(ByVal main As Frm_Main, ByVal path As String) As Integer
@@ -31,7 +24,7 @@ Public Class RotationEventsTests
                                        "SELECT ?, '', 'Titre', '', IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, cat)
                  main.Playlist.Rows.Clear()
 
-                 OpenModule(main, "PictureBox2_Click")
+                 ClickOn(main.PictureBox2)
                  RRules.BtRotationEditor.PerformClick()
                  REditor.txtListName.Text = list
                  REditor.BtNewList.PerformClick()
@@ -64,7 +57,7 @@ Public Class RotationEventsTests
         Dim fireAt As Date = Now.AddSeconds(3)
         OnUi(Sub()
                  main.Playlist.Rows.Clear()
-                 OpenModule(main, "PictureBox4_Click")
+                 ClickOn(main.PictureBox4)
                  With EventsMngr
                      .BtNewEvent.PerformClick()
                      .txtName.Text = "Evènement testé"

@@ -38,8 +38,7 @@ Public Module TestEnvironment
             NewDatabasePath()
             Dim ready As New ManualResetEvent(False)
             UiThread = New Thread(Sub()
-                                      Dim forms As Object = GetType(Frm_Main).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-                                      _Main = forms.Frm_Main
+                                      _Main = DefaultInstance("Frm_Main")
                                       AddHandler _Main.Shown, Sub() ready.Set()
                                       AddHandler Application.ThreadException, Sub(s, e) UiErrors.Add(e.Exception)
                                       Application.Run(_Main)
@@ -85,9 +84,20 @@ Public Module TestEnvironment
              End Sub)
     End Sub
 
+    ''' <summary>The program's default instance of a form (My.Forms, one per thread), on this thread.</summary>
+    Public Function DefaultInstance(ByVal name As String) As Object
+        Return CallByName(GetType(Frm_Main).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), name, CallType.Get)
+    End Function
+
+    ''' <summary>Raises a control's protected OnXxx event method on the UI thread, as Windows Forms does.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal method As String, Optional ByVal e As EventArgs = Nothing)
+        If e Is Nothing Then e = EventArgs.Empty
+        OnUi(Sub() c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e}))
+    End Sub
+
     ''' <summary>Clicks a control of the program (its Click handlers run on the UI thread).</summary>
     Public Sub ClickOn(ByVal c As Control)
-        OnUi(Sub() c.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty}))
+        Raise(c, "OnClick")
     End Sub
 
     ''' <summary>
