@@ -1,13 +1,11 @@
-Imports System.Reflection
 Imports Un4seen.Bass
 
 ''' <summary>The sound processing (issue 6): the module "Traitement de son logiciel" and the volume track bar.</summary>
 Public Class EffectsTests
 
-    ''' <summary>Raises a control's event as the user would, through its protected On... method.</summary>
     ''' <summary>Opens the sound processing module by clicking its icon.</summary>
     Private Shared Function OpenModule(ByVal main As Frm_Main) As AudioControler
-        Raise(main.PictureBox6, "OnClick")
+        ClickOn(main.PictureBox6)
         Return TraitementSon
     End Function
 

@@ -1,5 +1,4 @@
 Imports System.Diagnostics
-Imports System.Reflection
 Imports System.Threading
 Imports System.Threading.Tasks
 
