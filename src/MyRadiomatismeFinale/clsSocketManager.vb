@@ -57,7 +57,6 @@ Public Class clsSocketManager
                 Catch : clients.Remove(client) 'Error, so remove the client
                 End Try
             Next
-            Windows.Forms.Application.DoEvents()
         Loop Until mustQuit = True
         serverSocket.Close()
     End Sub
