@@ -36,7 +36,7 @@ Public Class PlaylistDatabaseTests
     ''' Acts, on the UI thread, on each of the next modal windows the program opens, in order (a
     ''' dialog, an InputBox, a MessageBox). Start it before the click that opens them.
     ''' </summary>
-    Private Shared Function Answer(ByVal ParamArray acts As Action(Of Form)()) As Task
+    Friend Shared Function Answer(ByVal ParamArray acts As Action(Of Form)()) As Task
         Dim main As Frm_Main = Program()
         Return Task.Run(Sub()
                             Dim last As Form = Nothing
@@ -119,6 +119,9 @@ Public Class PlaylistDatabaseTests
                      Assert.Equal("Artiste " & name, r.Cells(3).Value)
                      Assert.Equal("Titre " & name, r.Cells(4).Value)
                      Assert.Equal(5 * Bps, CLng(r.Cells(16).Value))
+                     ' The second of silence on each side is trimmed: the cue in and the end fall on the sound.
+                     Assert.InRange(CLng(r.Cells(12).Value), Bps - 20000, Bps)
+                     Assert.InRange(CLng(r.Cells(15).Value), 4 * Bps - 20000, 4 * Bps + 20000)
                  Next
              End Sub)
     End Sub

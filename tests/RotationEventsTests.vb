@@ -51,6 +51,53 @@ Public Class RotationEventsTests
     End Sub
 
     <Fact>
+    Public Sub TheGridsComboSetsEverySelectedCell()
+        Dim main As Frm_Main = Program()
+        Dim list As String = "Grille " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        ' Two hours far from now, so that the grid starts no rotation during the tests.
+        Dim h As Integer = (Now.Hour + 12) Mod 23
+        OnUi(Sub()
+                 RotationRule.AddList(list)
+                 ClickOn(main.PictureBox2)
+             End Sub)
+        Assert.True(WaitFor(Function() RRules.DgvRules.Rows.Count = 4 AndAlso RRules.lblMin45.Visible))
+        OnUi(Sub()
+                 Dim grid As DataGridView = RRules.DgvRules
+                 grid.ClearSelection()
+                 For Each c As DataGridViewCell In {grid(h, 0), grid(h, 1), grid(h + 1, 0), grid(h + 1, 1)}
+                     c.Selected = True
+                 Next
+                 RRules.cbRotations.SelectedItem = list
+                 Assert.All(grid.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(24, r.Cells.Count))
+                 ShowTab(1)
+             End Sub)
+        Assert.Equal(4L, CLng(Access.ParameterQuery("SELECT COUNT(IDCell) FROM mrm_rotation_grid, mrm_rotations_lists WHERE mrm_rotation_grid.IDList = mrm_rotations_lists.IDList AND Nom = ?", list)))
+        Assert.Empty(UiErrors)
+    End Sub
+
+    <Fact>
+    Public Sub AfterADeleteTheRulesEditorSavesNoRulesForTheDeletedList()
+        Dim main As Frm_Main = Program()
+        Dim list As String = "Supprimée " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        OnUi(Sub()
+                 ClickOn(main.PictureBox2)
+                 RRules.BtRotationEditor.PerformClick()
+                 REditor.txtListName.Text = list
+                 REditor.BtNewList.PerformClick()
+             End Sub)
+        Dim id As Integer = CInt(RotationRule.GetList(list)(0))
+        Dim answered As Threading.Tasks.Task = PlaylistDatabaseTests.Answer(Sub(f) f.DialogResult = Windows.Forms.DialogResult.Yes)
+        OnUi(Sub() REditor.BtDelList.PerformClick())
+        answered.Wait()
+        OnUi(Sub()
+                 REditor.BtInsert.PerformClick()
+                 REditor.BtSave.PerformClick()
+                 ShowTab(1)
+             End Sub)
+        Assert.Equal(0L, CLng(Access.ParameterQuery("SELECT COUNT(IDRule) FROM mrm_rotation_rules WHERE IDList = ?", id)))
+    End Sub
+
+    <Fact>
     Public Sub EventSavedInTheEditorFiresOnceAtItsTime()
         Dim main As Frm_Main = Program()
         Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)

@@ -228,6 +228,13 @@ Partial Public Class FileEditor
 
     End Sub
 
+    ' Mono's DataGridView never opens a header cell's own menu: a right-click on a header opens it here.
+    Private Sub ListFiles_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles ListFiles.ColumnHeaderMouseClick
+        If e.Button = MouseButtons.Right AndAlso ListFiles.Columns(e.ColumnIndex).HeaderCell.ContextMenuStrip IsNot Nothing Then
+            ListFiles.Columns(e.ColumnIndex).HeaderCell.ContextMenuStrip.Show(Cursor.Position)
+        End If
+    End Sub
+
     Private Sub cmsListColumns_ItemClicked(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim dgvVCount As Integer = 0
 

@@ -78,7 +78,7 @@ Namespace MyRadiomatismeFinale
                     ' to be stored as a negative number.
                     If _DAMPGain.Gain < Config("DAMPMaxLevel") Then
                         ' Compute avarage level of left and right channels
-                        tempDampS = (Pb_plm_l.Value + Pb_plm_r.Value) \ 2 * 0.0031
+                        tempDampS = ((Pb_plm_l.Value + Pb_plm_r.Value) \ 2) * 0.0031
                         ' Below the window the gain rises by DAMPAddLevel, above it
                         ' DAMPSubLevelSmall is added, and inside the window the gain is left as it
                         ' is.
@@ -284,8 +284,9 @@ Namespace MyRadiomatismeFinale
 
         Private Sub PlaylistMenu_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles PlaylistMenu.Opening
             ' The menu opens only when the playlist is enabled, its tab is shown and at least one
-            ' row is selected.
-            If Not Playlist.Enabled Or lastSelectedTab <> 1 Or Playlist.SelectedRows.Count <= 0 Then
+            ' row is selected, and not on a column header, which opens its own menu.
+            Dim p As Point = Playlist.PointToClient(Cursor.Position)
+            If Not Playlist.Enabled Or lastSelectedTab <> 1 Or Playlist.SelectedRows.Count <= 0 Or Playlist.HitTest(p.X, p.Y).Type = DataGridViewHitTestType.ColumnHeader Then
                 e.Cancel = True
             End If
         End Sub
@@ -451,6 +452,9 @@ Namespace MyRadiomatismeFinale
 
         Private Sub Bt_ConfigSoundCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bt_ConfigSoundCards.Click
             Frm_ConfigSoundcards.ShowDialog()
+            ' Application.Restart has closed this window and started the new instance, but under Mono the
+            ' quit message goes to the destroyed window and the main loop runs on: this process ends here.
+            If IsDisposed Then End
         End Sub
 
         Private Sub nudFontSizePlaylist_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFontSizePlaylist.ValueChanged

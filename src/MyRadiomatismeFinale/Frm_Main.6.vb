@@ -189,6 +189,13 @@ Partial Public Class Frm_Main
 
     End Sub
 
+    ' Mono's DataGridView never opens a header cell's own menu: a right-click on a header opens it here.
+    Private Sub Playlist_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles Playlist.ColumnHeaderMouseClick
+        If e.Button = MouseButtons.Right AndAlso Playlist.Columns(e.ColumnIndex).HeaderCell.ContextMenuStrip IsNot Nothing Then
+            Playlist.Columns(e.ColumnIndex).HeaderCell.ContextMenuStrip.Show(Cursor.Position)
+        End If
+    End Sub
+
     Private Sub cmsPlaylistColumns_ItemClicked(sender As Object, e As EventArgs)
 
         ' Afin de ne pas tout invisibiliser, s'il ne reste qu'une seule colonne, je ne fais rien.

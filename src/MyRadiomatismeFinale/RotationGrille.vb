@@ -114,6 +114,9 @@ Public Class RotationGrille
                     cbc.Value = "<Pas de rotation>"
                 End Try
 
+                ' Mono's cell setter inserts the new cell at j instead of replacing the old one, so the
+                ' old one is taken out first and each row keeps its 24 cells.
+                DgvRules.Rows(k).Cells.RemoveAt(j)
                 DgvRules.Rows(k).Cells(j) = cbc
 
             Next

@@ -117,8 +117,10 @@ Public Class RulesEditor
         If Not (RotationRule.RemoveAllRulesFromList(currentID) AndAlso RotationRule.RemoveList(currentID)) Then
             MessageBox.Show("Une erreur est survenue lors de la suppression." & vbNewLine & vbNewLine & Access.LastError)
         End If
-        ' Les règles de la liste supprimée ne sont pas réenregistrées.
+        ' Les règles de la liste supprimée ne sont pas réenregistrées, et l'éditeur ne garde aucune
+        ' liste (Mono ne signale pas la sélection perdue au rechargement).
         txtRules.Modified = False
+        lbLists.SelectedIndex = -1
         Load_Lists()
         RotationEngine.MajRules()
     End Sub
