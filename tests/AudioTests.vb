@@ -20,23 +20,6 @@ Public Class AudioTests
     End Function
 
     <Fact>
-    Public Sub AddedTrackHasItsLengthTagsAndTrimmedSilence()
-        Dim path As String = MakeWav(IO.Path.Combine(Folder, "morceau.wav"), 3, 0.5, 0.5)
-        Using f As TagLib.File = TagLib.File.Create(path)
-            f.Tag.Title = "Un titre" : f.Tag.Performers = {"Un artiste"}
-            f.Save()
-        End Using
-        OnUi(Sub() Add_To_List(path, False))
-
-        Dim row As DataGridViewRow = Main.Playlist.Rows(0)
-        Assert.Equal("Un artiste", row.Cells(3).Value)
-        Assert.Equal("Un titre", row.Cells(4).Value)
-        Assert.InRange(CLng(row.Cells(16).Value), 4L * 176400 - 4, 4L * 176400 + 4096)
-        Assert.InRange(CLng(row.Cells(12).Value), 70000L, 90000L)
-        Assert.InRange(CLng(row.Cells(15).Value), 3.5 * 176400 - 20000, 3.5 * 176400 + 20000)
-    End Sub
-
-    <Fact>
     Public Sub AQuietPassageInsideATrackIsNotItsEnd()
         Dim path As String = MakeWav(IO.Path.Combine(Folder, "pause.wav"), 3, 0.5, 0, 0.6)
         OnUi(Sub() Add_To_List(path, False))

@@ -118,6 +118,10 @@ Public Class BroadcastTests
         Try
             OnUi(Sub()
                      b.StreamInformations.Source = clsBroadcast.BROADCAST_SOURCE.SOURCE_LINEIN
+                     ' A device that does not exist cannot be opened; the first one of "Choix entrée" can.
+                     b.StreamInformations.SourceLineIn = 99
+                     Assert.Contains("Impossible d'ouvrir l'entrée ligne", Assert.ThrowsAny(Of Exception)(Sub() b.StartBroadcast(ChannelMix, True)).Message)
+                     b.StreamInformations.SourceLineIn = 0
                      b.StartBroadcast(ChannelMix, True)
                  End Sub)
             Assert.True(WaitFor(Function() events.Contains("Connected")), String.Join(", ", events))
@@ -138,6 +142,16 @@ Public Class BroadcastTests
             Assert.Equal("Mon serveur SHOUTcast", CStr(main.Invoke(Function() Broadcaster.txtNomServer.Text)))
             Assert.True(CBool(main.Invoke(Function() Broadcaster.gbServer.Enabled)))
             Dim id As String = CStr(main.Invoke(Function() Broadcaster.dgv_diffuseurs.SelectedRows(0).Cells(0).Value))
+            ' A mouse click can select the state image cell first: the row's broadcaster is loaded, station too.
+            OnUi(Sub()
+                     With Broadcaster.dgv_diffuseurs
+                         .ClearSelection()
+                         .Rows(rows).Cells(1).Selected = True
+                         Assert.Equal("Ma webradio", Broadcaster.txtRadioName.Text)
+                         .ClearSelection()
+                         .Rows(rows).Selected = True
+                     End With
+                 End Sub)
 
             ClickOn(Broadcaster.btDelBroadcaster)
             Assert.Equal(rows, CInt(main.Invoke(Function() Broadcaster.dgv_diffuseurs.Rows.Count)))
@@ -145,6 +159,34 @@ Public Class BroadcastTests
             Assert.Equal(0L, CLng(main.Invoke(Function() Access.ParameterQuery("SELECT COUNT(*) FROM MRM_BROADCAST WHERE IDBroadcaster = ?", id))))
         Finally
             OnUi(Sub() ShowTab(1))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EveryBroadcasterOfTheTableIsLoadedAtTheStartAndListed()
+        Dim main As Frm_Main = Program()
+        Dim ids As String() = Enumerable.Range(1, 3).Select(Function(i) "Essai" & i & "-" & Guid.NewGuid.ToString("N")).ToArray()
+        OnUi(Sub()
+                 For Each id As String In ids
+                     Access.ParameterQuery("INSERT INTO MRM_BROADCAST (IDBroadcaster, Nom, ServerAddress, ServerPort, ServerType, AudioFormat, AudioBitrate, AudioFrequency, AudioMode, AudioSource, AudioSourceLineIn, AutoReconnectDelay) " &
+                                           "VALUES (?, ?, '127.0.0.1', 8000, 0, 0, 128, 44100, 0, 0, -1, 5)", id, id)
+                 Next
+                 ' As the program's start does it
+                 LoadBroadcasters()
+             End Sub)
+        Try
+            Assert.All(ids, Sub(id) Assert.True(BroadcasterCollection.ContainsKey(id)))
+            OnUi(Sub()
+                     ClickOn(main.PictureBox3)
+                     Assert.Equal(3, Broadcaster.dgv_diffuseurs.Rows.Cast(Of DataGridViewRow).Count(Function(r) ids.Contains(CStr(r.Cells(0).Value))))
+                 End Sub)
+        Finally
+            OnUi(Sub()
+                     For Each id As String In ids
+                         RemoveBroadcaster(id)
+                     Next
+                     ShowTab(1)
+                 End Sub)
         End Try
     End Sub
 

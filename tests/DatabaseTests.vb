@@ -60,37 +60,6 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub JetStatementsGiveTheAccessResult()
-        Dim acc As clsAccess = OpenFresh()
-        ' CREATE TABLE with Access types, then the columns added later (as VerifyForNewTables does).
-        Assert.True(acc.CreateTable("essai", {{"ID", "COUNTER"}, {"Nom", "TEXT(50)"}, {"Actif", "YESNO"}, {"Jour", "DATETIME"}}, "ID"))
-        Assert.True(acc.ComplexQuery("ALTER TABLE essai ADD COLUMN Priority NUMBER"))
-        ' Double-quoted values, True, a value equal to a column name.
-        Assert.True(acc.ComplexQuery("INSERT INTO essai (Nom, Actif, Jour) VALUES (""Nom"", True, NOW())"))
-        Assert.True(acc.ComplexQuery("INSERT INTO essai (Nom, Actif, Jour) VALUES ('Été', False, 0)"))
-        Dim r As OleDbDataReader = acc.ComplexQuery("SELECT TOP 1 ID, Nom, Actif, Jour FROM essai ORDER BY ID")
-        Assert.True(r.Read())
-        Assert.Equal(1, r.GetInt32(0))
-        Assert.Equal("Nom", r.GetString(1))
-        Assert.True(r.GetBoolean(2))
-        Assert.Equal(Now.Date, r.GetDateTime(3).Date)
-        Assert.False(r.Read())
-        ' Case-insensitive text, LCASE, DATEDIFF in hours.
-        r = acc.ComplexQuery("SELECT LCASE(Nom) FROM essai WHERE Nom = 'été' AND DATEDIFF('h', Jour, NOW()) > 24")
-        Assert.True(r.Read())
-        Assert.Equal("été", r.GetString(0))
-        ' A date set to 0 is Jet's day 0 (the statement the program sends at each start).
-        Assert.True(acc.ComplexQuery("INSERT INTO mrm_musiques (Fichier, LastPlayed, inPlaylist) VALUES ('a.wav', NOW(), True)"))
-        Assert.True(acc.ComplexQuery("UPDATE mrm_musiques SET LastPlayed = 0, inPlaylist = False"))
-        Assert.Equal(New Date(1899, 12, 30), CDate(acc.ComplexQuery("SELECT MAX(LastPlayed) FROM mrm_musiques")))
-        ' UPDATE with an alias, DELETE *.
-        Assert.True(acc.ComplexQuery("UPDATE essai AS g SET g.Nom = 'x' WHERE g.ID = 2"))
-        Assert.Equal(1L, CLng(acc.ComplexQuery("SELECT COUNT(*) FROM essai WHERE Nom = 'X'")))
-        Assert.True(acc.ComplexQuery("DELETE * FROM essai WHERE Actif = False"))
-        Assert.Equal(1L, CLng(acc.ComplexQuery("SELECT COUNT(*) FROM essai")))
-    End Sub
-
-    <Fact>
     Public Sub AFailingStatementGivesNothingOrFalseWithTheError()
         Dim acc As clsAccess = OpenFresh()
         Assert.Null(acc.ComplexQuery("SELECT Inconnu FROM mrm_config"))

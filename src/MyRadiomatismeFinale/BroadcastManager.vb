@@ -61,6 +61,13 @@ Public Class BroadcastManager
             txtPassword.Text = temp_Infos.Password
             cbPublic.Checked = temp_Infos.isPublic
 
+            txtRadioName.Text = temp_Infos.StationName
+            txtRadioWebsite.Text = temp_Infos.StationWebsite
+            txtRadioGenre.Text = temp_Infos.StationGenre
+            txtRadioIRC.Text = temp_Infos.IRC
+            txtRadioICQ.Text = temp_Infos.ICQ
+            txtRadioAIM.Text = temp_Infos.AIM
+
             If temp_Infos.Type = clsBroadcast.BROADCAST_SERVER.BROADCAST_ICECAST Then
                 txtMountPoint.Text = temp_Infos.MountPoint
             Else
@@ -241,7 +248,9 @@ Public Class BroadcastManager
         If dgv_diffuseurs.SelectedCells.Count <= 0 Then
             ActiveUnactiveAll(vbTab, False)
         Else
-            LoadInformationsIHM(dgv_diffuseurs.SelectedCells.Item(0).Value)
+            ' The ID is in column 0 of the selected cell's row (under Mono the first selected cell of a
+            ' clicked row can be another one).
+            LoadInformationsIHM(dgv_diffuseurs.SelectedCells.Item(0).OwningRow.Cells(0).Value)
         End If
     End Sub
 #End Region

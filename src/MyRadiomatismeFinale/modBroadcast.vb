@@ -3,8 +3,8 @@ Imports System.Data.OleDb
 Namespace MyRadiomatismeFinale
 Module modBroadcast
     ''' <summary>
-    ''' Both fields are shared by every method here, and AddBroadcasterToList assigns reader as
-    ''' well.
+    ''' Both fields are shared by the loading loops here; AddBroadcasterToList, which they call,
+    ''' reads through its own reader.
     ''' </summary>
     Private reader As OleDbDataReader, s1 As String
 #Region "Variables"
@@ -103,7 +103,7 @@ Module modBroadcast
     ''' </summary>
     Public Sub AddBroadcasterToList(ByVal ID As String, Optional ByVal AddToList As Boolean = True)
         ' Quotes are doubled for the SQL literal, so O'Neil becomes O''Neil.
-        reader = Access.ComplexQuery("SELECT TOP 1 * FROM MRM_BROADCAST WHERE IDBroadcaster = '" & Replace(ID, "'", "''") & "'")
+        Dim reader As OleDbDataReader = Access.ComplexQuery("SELECT TOP 1 * FROM MRM_BROADCAST WHERE IDBroadcaster = '" & Replace(ID, "'", "''") & "'")
         If Not IsNothing(reader) Then
             reader.Read()
 

@@ -12,33 +12,27 @@ Partial Public NotInheritable Class Bass
     Private Sub New()
     End Sub
 
-    Private Shared initDevice As Integer = -1
+    ' Whether the last BASS_RecordInit of this thread succeeded: BASS_RecordStart records from its device.
+    <ThreadStatic> Private Shared recordInit As Boolean
 
     ' ---- devices, configuration, plug-ins (no initialisation is required before the other calls) ----
 
     Public Shared Function BASS_Init(device As Integer, freq As Integer, flags As BASSInit, win As IntPtr) As Boolean
         Dim count = BASS_GetDeviceInfos().Length
         If device < -1 OrElse device >= count Then Return Fail(BASSError.BASS_ERROR_DEVICE)
-        initDevice = If(device = -1, Math.Min(1, count - 1), device)
         Ok()
         Return True
     End Function
 
     Public Shared Function BASS_RecordInit(device As Integer) As Boolean
-        Dim count = BASS_RecordGetDeviceInfos().Length
-        If device < -1 OrElse device >= count OrElse count = 0 Then Return Fail(BASSError.BASS_ERROR_DEVICE)
+        recordInit = device >= -1 AndAlso device < BASS_RecordGetDeviceInfos().Length
+        If Not recordInit Then Return Fail(BASSError.BASS_ERROR_DEVICE)
         Ok()
         Return True
     End Function
 
-    Public Shared Function BASS_GetDevice() As Integer
-        Ok()
-        Return initDevice
-    End Function
-
     Public Shared Function BASS_Free() As Boolean
         FreeAll()
-        initDevice = -1
         Ok()
         Return True
     End Function
@@ -55,15 +49,16 @@ Partial Public NotInheritable Class Bass
             Dim m = Regex.Match(line, "^\s*\d+\s+\[([^\]]*)\]:\s*(.*)$")
             If Not m.Success Then Continue For
             Dim s = m.Groups(2).Value, i = s.IndexOf(" - ")
-            l.Add(New BASS_DEVICEINFO With {.name = If(i >= 0, s.Substring(i + 3), s).Trim(), .driver = m.Groups(1).Value.Trim()})
+            l.Add(New BASS_DEVICEINFO With {.name = If(i >= 0, s.Substring(i + 3), s).Trim()})
         Next
         Return l.ToArray()
     End Function
 
-    ' This machine's capture devices (may be none).
+    ' This machine's capture devices; without any, a silent capture device of the stand-in's own.
     Public Shared Function BASS_RecordGetDeviceInfos() As BASS_DEVICEINFO()
-        Return ProcLines("/proc/asound/pcm").Where(Function(l) l.Contains("capture") AndAlso l.Split(":"c).Length > 2).
-            Select(Function(l) New BASS_DEVICEINFO With {.name = l.Split(":"c)(2).Trim(), .driver = l.Split(":"c)(0).Trim()}).ToArray()
+        Dim l = ProcLines("/proc/asound/pcm").Where(Function(x) x.Contains("capture") AndAlso x.Split(":"c).Length > 2).
+            Select(Function(x) New BASS_DEVICEINFO With {.name = x.Split(":"c)(2).Trim()}).ToArray()
+        Return If(l.Length > 0, l, {New BASS_DEVICEINFO With {.name = "Silent capture"}})
     End Function
 
     Private Shared Function ProcLines(path As String) As String()
@@ -126,16 +121,6 @@ Partial Public NotInheritable Class Bass
     ' Stops and holds the position (a stream with AUTOFREE is freed).
     Public Shared Function BASS_ChannelStop(handle As Integer) As Boolean
         Return [On](handle, False, Function(c) Halt(c))
-    End Function
-
-    Public Shared Function BASS_ChannelPause(handle As Integer) As Boolean
-        Return [On](handle, False, Function(c)
-            If c.Mixer IsNot Nothing Then c.MixPaused = True : Return True
-            If c.Decode Then Return Fail(BASSError.BASS_ERROR_DECODE)
-            If c.State <> BASSActive.BASS_ACTIVE_PLAYING Then Return Fail(BASSError.BASS_ERROR_NOPLAY)
-            c.State = BASSActive.BASS_ACTIVE_PAUSED
-            Return True
-        End Function)
     End Function
 
     ' A decode channel is PLAYING until its data is used up; a mixer source paused in its mixer is PAUSED.
@@ -241,7 +226,7 @@ Partial Public NotInheritable Class Bass
     End Function
 
     ' Peak level: LOWORD left, HIWORD right, 0..32768. A decode channel is read 20 ms onward (-1 at its end);
-    ' a mixer or playing channel is measured at its clock position, times its volume; not playing gives 0.
+    ' a mixer or playing channel is measured at its clock position, times its volume and gains; not playing gives 0.
     Public Shared Function BASS_ChannelGetLevel(handle As Integer) As Integer
         Return [On](handle, -1, Function(c)
             Dim l As Single, r As Single, t = Now()
@@ -258,7 +243,8 @@ Partial Public NotInheritable Class Bass
                     PlayingPeaks(s, t, sl, sr)
                     l += sl : r += sr
                 Next
-                l *= c.VolAt(t) : r *= c.VolAt(t)
+                Dim g = c.VolAt(t) * GainOf(c)
+                l *= g : r *= g
             Else
                 PlayingPeaks(c, t, l, r)
             End If
@@ -272,7 +258,7 @@ Partial Public NotInheritable Class Bass
                     Function(c) If(c.Url Is Nothing OrElse String.IsNullOrEmpty(c.Url.Meta), New String() {}, New String() {c.Url.Meta}))
     End Function
 
-    ' ---- effects: kept on the channel (see StandIn.Effects); nothing is processed ----
+    ' ---- effects: kept on the channel; nothing is processed ----
 
     Public Shared Function BASS_ChannelSetFX(handle As Integer, type As BASSFXType, priority As Integer) As Integer
         Return SetFX(handle, type, priority)
@@ -284,10 +270,6 @@ Partial Public NotInheritable Class Bass
 
     Public Shared Function BASS_FXSetParameters(fx As Integer, par As Object) As Boolean
         Return CopyFX(fx, par, True)
-    End Function
-
-    Public Shared Function BASS_FXGetParameters(fx As Integer, par As Object) As Boolean
-        Return CopyFX(fx, par, False)
     End Function
 End Class
 

@@ -190,7 +190,7 @@ Friend Module Eng
         Return (CInt(Math.Min(32768, Math.Round(r * 32768))) << 16) Or CInt(Math.Min(32768, Math.Round(l * 32768)))
     End Function
 
-    ' Peaks of what a running channel plays now: the 20 ms before its position, times its volume.
+    ' Peaks of what a running channel plays now: the 20 ms before its position, times its volume and gains.
     Friend Sub PlayingPeaks(c As Chan, t As Double, ByRef l As Single, ByRef r As Single)
         If c.Url IsNot Nothing Then
             l = c.Url.PeakL : r = c.Url.PeakR
@@ -198,7 +198,8 @@ Friend Module Eng
             Dim p = CLng(Math.Floor(c.Pos)), st = Math.Max(0, p - CLng(c.Rate * 0.02))
             Peaks(c, ReadFrames(c, st, CInt(p - st)), l, r)
         End If
-        l *= c.VolAt(t) : r *= c.VolAt(t)
+        Dim g = c.VolAt(t) * GainOf(c)
+        l *= g : r *= g
     End Sub
 
     ' ---- effects: FX parameter objects and DSP objects on a channel, highest priority first ----
@@ -216,15 +217,19 @@ Friend Module Eng
         Return [On](h, False, Function(c) c.Effects.RemoveAll(Function(p) p.Value Is o) > 0)
     End Function
 
-    Friend Function EffectsOf(h As Integer) As IList(Of Object)
-        Return [On](Of IList(Of Object))(h, New List(Of Object), Function(c) c.Effects.Select(Function(p) p.Value).ToList())
+    ' The product of the gains of the DSP_Gain objects on a channel (1 without any): they scale its samples.
+    Friend Function GainOf(c As Chan) As Single
+        Dim g = 1.0
+        For Each d In c.Effects.Select(Function(p) p.Value).OfType(Of Misc.DSP_Gain)()
+            g *= d.Gain
+        Next
+        Return CSng(g)
     End Function
 
     Friend Function SetFX(h As Integer, type As BASSFXType, priority As Integer) As Integer
         Dim par As Object
         Select Case type
             Case BASSFXType.BASS_FX_DX8_COMPRESSOR : par = New BASS_DX8_COMPRESSOR()
-            Case BASSFXType.BASS_FX_DX8_ECHO : par = New BASS_DX8_ECHO()
             Case BASSFXType.BASS_FX_DX8_PARAMEQ : par = New BASS_DX8_PARAMEQ()
             Case BASSFXType.BASS_FX_DX8_REVERB : par = New BASS_DX8_REVERB()
             Case Else : Fail(BASSError.BASS_ERROR_ILLTYPE) : Return 0

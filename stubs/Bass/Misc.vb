@@ -1,5 +1,6 @@
 ' Stand-in for the Bass.Net wrapper's Un4seen.Bass.Misc helpers (WaveForm, DSP_Gain, DSP_Delay), written for
-' this project. WaveForm really decodes the file; the DSPs only sit on their channel (nothing is processed).
+' this project. WaveForm really decodes the file; a DSP_Gain scales its channel's samples (levels and mixed data),
+' a DSP_Delay only sits on its channel (nothing is processed).
 Imports System
 Imports System.Collections.Generic
 Imports System.Diagnostics
@@ -230,18 +231,6 @@ Public MustInherit Class BaseDSP
         Me.channel = channel : Me.priority = priority
         If channel <> 0 Then Start()
     End Sub
-
-    Public ReadOnly Property ChannelHandle As Integer
-        Get
-            Return channel
-        End Get
-    End Property
-
-    Public ReadOnly Property IsAssigned As Boolean
-        Get
-            Return EffectsOf(channel).Contains(Me)
-        End Get
-    End Property
 
     Public Function Start() As Boolean
         Return AddEffect(channel, Me, priority)

@@ -44,7 +44,6 @@ End Enum
 
 Public Enum BASSFXType
     BASS_FX_DX8_COMPRESSOR = 1
-    BASS_FX_DX8_ECHO = 3
     BASS_FX_DX8_PARAMEQ = 7
     BASS_FX_DX8_REVERB = 8
 End Enum
@@ -54,11 +53,11 @@ Public Enum BASSError
     BASS_ERROR_FILEOPEN = 2
     BASS_ERROR_HANDLE = 5
     BASS_ERROR_POSITION = 7
+    BASS_ERROR_INIT = 8
     BASS_ERROR_ALREADY = 14
     BASS_ERROR_ILLTYPE = 19
     BASS_ERROR_ILLPARAM = 20
     BASS_ERROR_DEVICE = 23
-    BASS_ERROR_NOPLAY = 24
     BASS_ERROR_NOTAVAIL = 37
     BASS_ERROR_DECODE = 38
     BASS_ERROR_FILEFORM = 41
@@ -70,12 +69,12 @@ Public Delegate Function STREAMPROC(handle As Integer, buffer As IntPtr, length 
 Public Delegate Sub DOWNLOADPROC(buffer As IntPtr, length As Integer, user As IntPtr)
 
 Public Class BASS_DEVICEINFO
-    Public name As String = "", driver As String = ""
+    Public name As String = ""
 End Class
 
 ' DirectX 8 effect parameters, with DirectX's defaults.
 Public Class BASS_DX8_REVERB
-    Public fInGain As Single = 0, fReverbMix As Single = 0, fReverbTime As Single = 1000, fHighFreqRTRatio As Single = 0.001F
+    Public fInGain As Single = 0, fReverbMix As Single = 0, fReverbTime As Single = 1000
 End Class
 
 Public Class BASS_DX8_COMPRESSOR
@@ -83,11 +82,7 @@ Public Class BASS_DX8_COMPRESSOR
 End Class
 
 Public Class BASS_DX8_PARAMEQ
-    Public fCenter As Single = 8000, fBandwidth As Single = 12, fGain As Single = 0
-End Class
-
-Public Class BASS_DX8_ECHO
-    Public fWetDryMix As Single = 50, fFeedback As Single = 50, fLeftDelay As Single = 500, fRightDelay As Single = 500, lPanDelay As Boolean
+    Public fCenter As Single = 8000, fGain As Single = 0
 End Class
 
 ' The wrapper's own registration: accepted and ignored.
@@ -96,16 +91,6 @@ Public NotInheritable Class BassNet
     End Sub
     Public Shared Sub Registration(eMail As String, registrationKey As String)
     End Sub
-End Class
-
-' Stand-in only, not part of Bass.Net: lets tests see what is on a channel.
-Public NotInheritable Class StandIn
-    Private Sub New()
-    End Sub
-    ' The FX parameter objects and DSP objects on the channel, highest priority first (empty if invalid).
-    Public Shared Function Effects(handle As Integer) As Collections.Generic.IList(Of Object)
-        Return EffectsOf(handle)
-    End Function
 End Class
 
 End Namespace

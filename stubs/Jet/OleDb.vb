@@ -51,10 +51,6 @@ Public NotInheritable Class OleDbConnection
         End Try
     End Sub
 
-    Public Sub Close()
-        If Db IsNot Nothing Then Db.Close()
-    End Sub
-
     Public Function CreateCommand() As OleDbCommand
         Return New OleDbCommand() With {.Connection = Me}
     End Function
