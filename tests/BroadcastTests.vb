@@ -93,6 +93,48 @@ Public Class BroadcastTests
     End Sub
 
     <Fact>
+    Public Sub AStreamOnAirShowsItsTitles()
+        Dim main As Frm_Main = Program()
+        ' A stream with no metadata at all: a plain HTTP server that sends a WAV file and stays open.
+        Dim wav As Byte() = IO.File.ReadAllBytes(MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), "mrm-plain.wav"), 10))
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Dim done As New Threading.ManualResetEvent(False)
+        server.Start()
+        Threading.Tasks.Task.Run(Sub()
+                                     Using client As Net.Sockets.TcpClient = server.AcceptTcpClient()
+                                         Dim head As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Type: audio/wav" & vbCrLf & vbCrLf)
+                                         client.GetStream().Write(head, 0, head.Length)
+                                         client.GetStream().Write(wav, 0, wav.Length)
+                                         done.WaitOne(20000)
+                                     End Using
+                                 End Sub)
+        Try
+            OnUi(Sub() Add_To_List("http://127.0.0.1:" & CType(server.LocalEndpoint, Net.IPEndPoint).Port & "/plain.wav", False))
+            ClickOn(main.Btn_Play)
+            Assert.True(WaitFor(Function() main.Lbl_CurrentTitle.Text = "Pas d'information (flux)"), main.Lbl_CurrentTitle.Text)
+        Finally
+            done.Set()
+            server.Stop()
+        End Try
+
+        ' A web radio whose title holds a semicolon: the title is shown whole.
+        Silence()
+        Dim events As New List(Of String)
+        Dim b As clsBroadcast = NewBroadcaster(events, clsBroadcast.BROADCAST_SERVER.BROADCAST_ICECAST, "mrmsource", "/mrm-ecoute.mp3", clsBroadcast.BROADCAST_FORMAT.FORMAT_MP3)
+        Try
+            OnUi(Sub() b.StartBroadcast(ChannelMix, True))
+            Assert.True(WaitFor(Function() events.Contains("Connected")), String.Join(", ", events))
+            OnUi(Sub() b.UpdateTitle("Un; deux", Nothing))
+            Assert.True(WaitFor(Function() ServerStatus().Contains("""title"":""Un; deux""")))
+            OnUi(Sub() Add_To_List("http://127.0.0.1:" & IcecastPort() & "/mrm-ecoute.mp3", False))
+            ClickOn(main.Btn_Play)
+            Assert.True(WaitFor(Function() main.Lbl_CurrentTitle.Text = "Un; deux   (flux)"), main.Lbl_CurrentTitle.Text)
+        Finally
+            OnUi(Sub() RemoveBroadcaster(b.StreamInformations.ID))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ShoutcastSourceStreamsAacInMono()
         Dim events As New List(Of String)
         Dim b As clsBroadcast = NewBroadcaster(events, clsBroadcast.BROADCAST_SERVER.BROADCAST_SHOUTCAST, "mrmsource", "/", clsBroadcast.BROADCAST_FORMAT.FORMAT_AAC)
@@ -143,13 +185,20 @@ Public Class BroadcastTests
             Assert.True(CBool(main.Invoke(Function() Broadcaster.gbServer.Enabled)))
             Dim id As String = CStr(main.Invoke(Function() Broadcaster.dgv_diffuseurs.SelectedRows(0).Cells(0).Value))
             ' A mouse click can select the state image cell first: the row's broadcaster is loaded, station too.
+            ' Loading shows no statistics login when statistics are off, and no SHOUTcast mount point,
+            ' but keeps those stored.
+            Dim infos As Func(Of clsBroadcast._Broadcaster) = Function() CType(BroadcasterCollection(id), clsBroadcast).StreamInformations
             OnUi(Sub()
+                     CType(BroadcasterCollection(id), clsBroadcast).StreamInformations.RecupStats = False
                      With Broadcaster.dgv_diffuseurs
                          .ClearSelection()
                          .Rows(rows).Cells(1).Selected = True
                          Assert.Equal("Ma webradio", Broadcaster.txtRadioName.Text)
                          .ClearSelection()
                          .Rows(rows).Selected = True
+                         Assert.Equal("", Broadcaster.txtStatsPseudo.Text)
+                         Assert.Equal("admin", infos().StatsPseudo)
+                         Assert.Equal("/", infos().MountPoint)
                      End With
                  End Sub)
 

@@ -26,6 +26,11 @@ Public Class RemoteControlTests
         Assert.Equal("ADDTOPLAYLIST" & vbLf & "True", Send("ADDTOPLAYLIST" & vbLf & path & vbLf))
         Assert.True(WaitFor(Function() Main.Lbl_CurrentTitle.Text = "Distant - Titre"))
         Assert.Equal("CURRENTTITLE" & vbLf & "Distant - Titre", Send("CURRENTTITLE" & vbLf))
+        ' A client that ends its lines with CRLF, such as telnet
+        Assert.Equal("CURRENTTITLE" & vbLf & "Distant - Titre", Send("CURRENTTITLE" & vbCrLf))
+        ' The commands are not authenticated: the server listens on this machine only.
+        Dim listening As Net.Sockets.Socket = GetType(clsSocketManager).GetField("serverSocket", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Main.ServerSystem)
+        Assert.Equal(Net.IPAddress.Loopback, CType(listening.LocalEndPoint, Net.IPEndPoint).Address)
     End Sub
 
     <Fact>
@@ -39,6 +44,8 @@ Public Class RemoteControlTests
                                     box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot Main AndAlso f.Visible AndAlso f.GetType().Name.Contains("MessageBox"))
                                     Return box IsNot Nothing
                                 End Function))
+            ' The server still answers while the message is up.
+            Assert.Equal("CURRENTTITLE" & vbLf & "Aucun fichier.", Send("CURRENTTITLE" & vbLf))
             box.Invoke(Sub() box.Close())
         End Using
         Assert.Equal(0, Main.Playlist.Rows.Count)

@@ -29,6 +29,7 @@ Public Class BroadcastManager
             ActiveUnactiveAll(ID, False)
         Else
             'Le diffuseur existe.
+            isLoading = True
             temp_Infos = BroadcasterCollection.Item(selectedID).StreamInformations
 
             'Chargement des informations 
@@ -116,6 +117,8 @@ Public Class BroadcastManager
             cbFrequence.SelectedItem = temp_Infos.Frequency & " Hz (" & temp_Infos.Frequency.ToString.Substring(0, 2) & " kHz)"
 
             cbMessages.Checked = temp_Infos.ActiveMessages
+            gbInfos.Enabled = temp_Infos.ActiveMessages
+            isLoading = False
 
             'Si le diffuseur est démarré, les options sont désractivées et le bouton "start" devient "arréter"
             If BroadcasterCollection.Item(selectedID).isStarted Then

@@ -69,7 +69,7 @@ Partial Public Class Frm_Main
         ' The engine receives the rule instance, so the rules must be created first.
         RotationEngine = New clsRotationEngine(RotationRule)
 
-        SplashLoading.UpdateState(60, "Vérification des nouvelles tables...")
+        SplashLoading.UpdateState(31, "Vérification des nouvelles tables...")
         ' This runs only after the database connection has been opened above.
         VerifyForNewTables()
 

@@ -90,7 +90,7 @@ Partial Public Class Frm_Main
     End Sub
 
     Private Sub VerifyForNewTables()
-        SplashLoading.UpdateState(62, "Vérification des nouvelles tables : ajout d'une colonne...")
+        SplashLoading.UpdateState(32, "Vérification des nouvelles tables : ajout d'une colonne...")
         Dim broadcastFields(,) As String
         Dim eventFields(,) As String
         Dim messageFields(,) As String
@@ -131,7 +131,7 @@ Partial Public Class Frm_Main
         End If
 
 
-        SplashLoading.UpdateState(64, "Vérification des nouvelles tables : évènements...")
+        SplashLoading.UpdateState(33, "Vérification des nouvelles tables : évènements...")
         ' Ajout de priorités pour les évènements
         If Access.ComplexQuery("SELECT TOP 1 Priority FROM mrm_events") Is Nothing Then
             If Not Access.ComplexQuery("ALTER TABLE mrm_events ADD COLUMN Priority NUMBER") Then
@@ -149,7 +149,7 @@ Partial Public Class Frm_Main
                 If Not Access.CreateTable("MRM_EVENTS", eventFields, Nothing) Then MessageBox.Show("Création/MAJ table events : " & Access.LastError, "Erreur")
             End If
         End If
-        SplashLoading.UpdateState(66, "Vérification des nouvelles tables : messages des diffuseurs...")
+        SplashLoading.UpdateState(34, "Vérification des nouvelles tables : messages des diffuseurs...")
         ' Ajout des tables pour les messages diffuseurs
         If Access.ComplexQuery("SELECT TOP 1 IDMessage FROM mrm_broadcaster_messages") Is Nothing Then
             ' IDMessage is a COUNTER, so Access numbers new messages itself.
@@ -346,8 +346,9 @@ Partial Public Class Frm_Main
     Private Sub TimerMAJHour_Tick(sender As System.Object, e As System.EventArgs) Handles TimerMAJHour.Tick
         LblHour.Text = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
 
-        ' The date label is rebuilt only when the clock reads exactly midnight.
-        If LblHour.Text = "00:00:00" Then LblDay.Text = Days(Now.DayOfWeek) & " " & CStr(Now.Day) & " " & Months(Now.Month - 1) & " " & CStr(Now.Year)
+        ' The date label is rebuilt during the first minute after midnight, so a tick that skips
+        ' the exact second still changes it.
+        If LblHour.Text.StartsWith("00:00:") Then LblDay.Text = Days(Now.DayOfWeek) & " " & CStr(Now.Day) & " " & Months(Now.Month - 1) & " " & CStr(Now.Year)
     End Sub
 
 
@@ -390,7 +391,7 @@ Partial Public Class Frm_Main
                     If ms > 10 AndAlso TimerIntro.Enabled Then
                         TimerIntro.Stop()
                         Lbl_Intro.ForeColor = Color.Black
-                        LoopState = HIGHLIGHT_STATE.STATE_NORMAL
+                        IntroState = HIGHLIGHT_STATE.STATE_NORMAL
                     ElseIf ms <= 10 AndAlso Not (TimerIntro.Enabled) Then
                         TimerIntro.Start()
                     End If
@@ -449,12 +450,12 @@ Partial Public Class Frm_Main
     Private Sub TimerIntro_Tick(sender As System.Object, e As System.EventArgs) Handles TimerIntro.Tick
         ' The timer stops itself once the track is no longer playing or the intro panel is hidden.
         If clsAudio(clsAudio.CurrentChannel).IsPlaying AndAlso FLPIntro.Visible = True Then
-            If LoopState = HIGHLIGHT_STATE.STATE_NORMAL Then
+            If IntroState = HIGHLIGHT_STATE.STATE_NORMAL Then
                 Lbl_Intro.ForeColor = Color.Red
-                LoopState = HIGHLIGHT_STATE.STATE_HIGHLIGHT
+                IntroState = HIGHLIGHT_STATE.STATE_HIGHLIGHT
             Else
                 Lbl_Intro.ForeColor = Color.Black
-                LoopState = HIGHLIGHT_STATE.STATE_NORMAL
+                IntroState = HIGHLIGHT_STATE.STATE_NORMAL
             End If
         Else
             TimerIntro.Stop()

@@ -256,10 +256,11 @@ Partial Public Class Frm_Main
     End Sub
     Private Sub Pb_Progress_MouseLeave(sender As Object, e As EventArgs) Handles pb_Progress.MouseLeave
 
+        ' The hover ends even when playback has stopped meanwhile.
+        ProgressBarMouseHover = False
         If IsNothing(clsAudio) Then Exit Sub
         If clsAudio.isPlaying(-1) = False Then Exit Sub
 
-        ProgressBarMouseHover = False
         pb_Progress.Cursor = Cursors.Arrow
         pb_Progress.BackColor = Color.FromArgb(115, 115, 115)
 
@@ -348,13 +349,14 @@ Partial Public Class Frm_Main
 
         '### Récupération des métadonnées reçues
         tagHTTP = Bass.BASS_ChannelGetTagsMETA(channel)
+        If IsNothing(tagHTTP) Then tagHTTP = New String() {} 'A stream without a metadata block
         tagHash.Clear()
 
-        ' When all the metadata arrives as one string, it is split into pairs. For example,
-        ' "StreamTitle='Abc';StreamUrl='x';" gives "StreamTitle='Abc'", "StreamUrl='x'" and an
-        ' empty item. A value that contains ';' is also cut at that point.
+        ' When all the metadata arrives as one string, it is split into pairs after each closing
+        ' quote. For example, "StreamTitle='A;b';StreamUrl='x';" gives "StreamTitle='A;b'",
+        ' "StreamUrl='x'" and an empty item, so a ';' inside a value stays in it.
         If tagHTTP.Length = 1 Then
-            tagHTTP = tagHTTP(0).Split(";")
+            tagHTTP = System.Text.RegularExpressions.Regex.Split(tagHTTP(0), "(?<=');")
         End If
         For i = 0 To tagHTTP.Length - 1
             ' This skips the empty item left by a trailing ';'.

@@ -15,7 +15,7 @@ Public Class clsSocketManager
     Sub New()
         Dim port As Integer : port = 4330  'Setup port
         Try 'Setup serverSocket
-            serverSocket.Bind(New IPEndPoint(IPAddress.Any, port))
+            serverSocket.Bind(New IPEndPoint(IPAddress.Loopback, port)) 'This machine only: the commands are not authenticated
             serverSocket.Listen(1)
             Thread = New System.Threading.Thread(AddressOf ServerCheck)
             Thread.Start()
@@ -54,21 +54,27 @@ Public Class clsSocketManager
                     End If
                     data = Nothing 'Clean up
                     length = 0
-                Catch : clients.Remove(client) 'Error, so remove the client
+                Catch ex As Exception 'Error, so remove and close the client
+                    clients.Remove(client)
+                    client.Close()
+                    Logger.LogMessage("Erreur du serveur d'écoute : " & ex.Message)
                 End Try
             Next
         Loop Until mustQuit = True
+        For Each client As Socket In clients
+            client.Close()
+        Next
         serverSocket.Close()
     End Sub
 
 
     Private Sub HandleData(ByVal Data As Byte(), ByVal socket As Socket)
-        ReDim Preserve Data(Data.Length - 2) 'Cut 2 bytes from the Data. So the last characters from data.. [CRLF]
+        ReDim Preserve Data(Data.Length - 2) 'Cut the padding byte at the end of Data (it was sized Available + 1)
         Dim strData As String 'String for the data
 
         'Convert Data into strData
         Dim encoding As New ASCIIEncoding
-        strData = encoding.GetString(Data)
+        strData = encoding.GetString(Data).Replace(vbCr, "") 'A CRLF line ending splits as LF
 
         'Split the data
         Dim splitData As String() = strData.Split(vbLf)
@@ -76,7 +82,7 @@ Public Class clsSocketManager
 
         Select Case splitData(0)
             Case "CURRENTTITLE"
-                socket.Send(encoding.GetBytes("CURRENTTITLE" & vbLf & LabelCurrentTitle.Text))
+                socket.Send(encoding.GetBytes("CURRENTTITLE" & vbLf & LabelCurrentTitle.Invoke(Function() LabelCurrentTitle.Text)))
             Case "ADDTOPLAYLIST"
                 ' Frm_Main's default instance is per thread, so the file is added and played on the
                 ' thread of the window this server was created for.
@@ -86,7 +92,8 @@ Public Class clsSocketManager
                                 End Sub)
                 socket.Send(encoding.GetBytes("ADDTOPLAYLIST" & vbLf & True))
             Case Else
-                MsgBox(strData)
+                ' Shown on the window's thread without waiting, so the server goes on serving.
+                Playlist.BeginInvoke(Sub() MsgBox(strData))
         End Select
 
     End Sub

@@ -33,6 +33,7 @@ Module modBroadcast
                 ' Lets the window repaint between rows while many broadcasters load.
                 Application.DoEvents()
             End While
+            reader.Close()
         Else
             MessageBox.Show("Erreur de chargement de la liste des diffuseurs :" & ControlChars.CrLf & Access.LastError)
             Logger.LogMessage("Erreur lors de la requête d'instanciation des diffuseurs dans ""modBroadcast"" (" & Access.LastError & ")")
@@ -71,6 +72,7 @@ Module modBroadcast
                     End If
                     Application.DoEvents()
                 End While
+                reader.Close()
             End If
         Else
             MessageBox.Show("Erreur de chargement de la liste des diffuseurs :" & ControlChars.CrLf & Access.LastError)
@@ -151,6 +153,7 @@ Module modBroadcast
                     AddRow(ID, My.Resources.Diff_Off, reader("Nom"), "0/0")
                 End If
             End If
+            reader.Close()
         End If
 
     End Sub

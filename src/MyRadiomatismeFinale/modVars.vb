@@ -28,6 +28,7 @@ Public Module modVars
     Public ProgressState As PROGRESS_STATE
     Public StopState As HIGHLIGHT_STATE
     Public LoopState As HIGHLIGHT_STATE
+    Public IntroState As HIGHLIGHT_STATE
     Public SoundState As HIGHLIGHT_STATE
     Public StopWarningState As HIGHLIGHT_STATE
 

@@ -252,10 +252,11 @@ Partial Public NotInheritable Class Bass
         End Function)
     End Function
 
-    ' The last ICY metadata block of an internet stream, e.g. {"StreamTitle='...';StreamUrl='...';"}; else {}.
+    ' The last ICY metadata block of an internet stream, e.g. {"StreamTitle='...';StreamUrl='...';"}; else
+    ' Nothing, as BASS gives no tags before a stream has sent a metadata block.
     Public Shared Function BASS_ChannelGetTagsMETA(handle As Integer) As String()
-        Return [On](handle, New String() {},
-                    Function(c) If(c.Url Is Nothing OrElse String.IsNullOrEmpty(c.Url.Meta), New String() {}, New String() {c.Url.Meta}))
+        Return [On](handle, Nothing,
+                    Function(c) If(c.Url Is Nothing OrElse String.IsNullOrEmpty(c.Url.Meta), Nothing, New String() {c.Url.Meta}))
     End Function
 
     ' ---- effects: kept on the channel; nothing is processed ----
