@@ -263,4 +263,45 @@ Public Class BroadcastTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AMessageShownWithoutTitleKeepsItsLastText()
+        Dim events As New List(Of String)
+        Dim b As clsBroadcast = NewBroadcaster(events, clsBroadcast.BROADCAST_SERVER.BROADCAST_ICECAST, "mrmsource", "/mrm-format.mp3", clsBroadcast.BROADCAST_FORMAT.FORMAT_MP3)
+        Dim id As String = b.StreamInformations.ID
+        Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), "Radio - Morceau du jour.wav"), 30)
+        Dim onAir As DataGridViewRow = Nothing
+        OnUi(Sub() Add_To_List(wav, False))
+        ClickOn(Program().Btn_Play)
+        Try
+            OnUi(Sub()
+                     ' A row marked in column 9 gives no keywords: the message's stored text is shown
+                     onAir = clsAudio(clsAudio.CurrentChannel).Row
+                     onAir.Cells(9).Value = True
+                     ' Edited twice: only the second text is left
+                     For Each text As String In {"Ancien message", "En direct : %Current:Title%"}
+                         Dim editor As Frm_BroadcasterMessages = DefaultInstance("Frm_BroadcasterMessages")
+                         editor.LoadMessagesEditor(id)
+                         editor.dgvMessages.Rows.Clear()
+                         editor.dgvMessages.Rows.Add(text, 1)
+                         editor.btSave.PerformClick()
+                     Next
+                     b.StreamInformations.ActiveMessages = True
+                     b.StartBroadcast(ChannelMix, True)
+                 End Sub)
+            Assert.True(WaitFor(Function() events.Contains("Connected")), String.Join(", ", events))
+            Assert.True(WaitFor(Function() ServerStatus().Contains("""title"":""En direct : %Current:Title%""")), ServerStatus())
+            OnUi(Sub() onAir.Cells(9).Value = False)
+            Assert.True(WaitFor(Function() ServerStatus().Contains("""title"":""En direct : Morceau du jour""")), ServerStatus())
+            ' Marked again: the text formatted last stays
+            OnUi(Sub() onAir.Cells(9).Value = True)
+            Threading.Thread.Sleep(2500)
+            Assert.Contains("""title"":""En direct : Morceau du jour""", ServerStatus())
+        Finally
+            OnUi(Sub()
+                     RemoveBroadcaster(id)
+                     If Not IsNothing(clsAudio(clsAudio.CurrentChannel)) Then clsAudio.Stopper(clsAudio(clsAudio.CurrentChannel).Channel)
+                 End Sub)
+        End Try
+    End Sub
+
 End Class

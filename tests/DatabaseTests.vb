@@ -45,7 +45,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub AnEmptyConfigTableIsSeededWithTheDefaults()
+    Public Sub AnEmptyConfigTableIsSeededWithTheDefaultsAndAnyTableGetsTheNewKeys()
         Dim savedAccess As clsAccess = Access
         Try
             Access = OpenFresh()
@@ -54,6 +54,12 @@ Public Class DatabaseTests
             Assert.True(cfg.Usable)
             Assert.Equal("5", CStr(cfg("MaxFilesInPlaylist")))
             Assert.Equal("22", CStr(cfg("PlaylistFontSize")))
+            ' A table that has rows gets the newer keys and loses the obsolete ones too
+            Assert.True(Access.ComplexQuery("DELETE FROM mrm_config WHERE IDConfig = 'PlaylistFontSize'"))
+            Assert.True(Access.ComplexQuery("INSERT INTO mrm_config VALUES ('RotationAlbumBefore', '1')"))
+            cfg = New clsConfig()
+            Assert.Equal("22", CStr(cfg("PlaylistFontSize")))
+            Assert.False(cfg.ConfigValueExists("RotationAlbumBefore"))
         Finally
             Access = savedAccess
         End Try

@@ -74,6 +74,21 @@ Public Class EffectsTests
     End Sub
 
     <Fact>
+    Public Sub TheDelayTimeReadsBackWhereTheDecimalSeparatorIsAPoint()
+        Dim main As Frm_Main = Program()
+        OnUi(Sub()
+                 Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                 Try
+                     Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                     Config("DelayTime") = 0.5
+                     Assert.Equal(0.5D, OpenModule(main).nudDelay.Value)
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentCulture = culture
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ALowerVolumeLowersTheMixersLevel()
         Dim main As Frm_Main = Program()
         Dim level As Func(Of Integer) = Function() Utils.LowWord32(CInt(main.Invoke(Function() Bass.BASS_ChannelGetLevel(ChannelMix))))

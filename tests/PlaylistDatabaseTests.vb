@@ -123,6 +123,10 @@ Public Class PlaylistDatabaseTests
                      Assert.InRange(CLng(r.Cells(12).Value), Bps - 20000, Bps)
                      Assert.InRange(CLng(r.Cells(15).Value), 4 * Bps - 20000, 4 * Bps + 20000)
                  Next
+                 ' MakeListDelegate fills the length, category and duration columns as the button does
+                 MakeListDelegate(a)
+                 Dim picked As DataGridViewRow = Waiting(folder)(0), made As DataGridViewRow = Waiting(folder).Last()
+                 Assert.Equal({picked.Cells(16).Value, picked.Cells(17).Value, picked.Cells(18).Value}, {made.Cells(16).Value, made.Cells(17).Value, made.Cells(18).Value})
              End Sub)
     End Sub
 

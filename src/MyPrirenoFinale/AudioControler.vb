@@ -118,9 +118,9 @@ Public Class AudioControler
 	Private Sub LoadDelay()
 		' Initialisation ...
 		Me.cbDelay.Checked = Config("DelayEnabled")
-		' The text is converted to Decimal using the current culture. A stored "0.5" becomes "0,5"
-		' so it reads as one half where the comma is the decimal separator.
-		Me.nudDelay.Value = Config("DelayTime").ToString.Replace(".", ",")
+		' The text is read with a point as decimal separator whatever the culture: a stored "0,5"
+		' becomes "0.5", so both forms read as one half.
+		Me.nudDelay.Value = Decimal.Parse(Config("DelayTime").ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
 		Me.tbFeedbackDelay.Value = Config("DelayFeedback")
 		Me.tbWetDryDelay.Value = Config("DelayDryWet")
 

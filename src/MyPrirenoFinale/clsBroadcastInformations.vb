@@ -110,6 +110,7 @@ Public Class clsBroadcastInformations
             ' Copie du sous tableau pour la version déformatée
             Me.MessagesFormated.Add(tmpArray)
         End While
+        reader.Close()
 
     End Sub
 
@@ -221,9 +222,9 @@ Public Class clsBroadcastInformations
                 Message = Message.Replace("%Next:Album%", "Inconnu")
             End If
 
-            ' Stores the substituted text at the current index, replacing the shared sub-array in
-            ' MessagesFormated.
-            MessagesFormated.Item(MessageID) = Message
+            ' Stores the substituted text and the duration at the current index, in a new sub-array
+            ' that replaces the shared one in MessagesFormated.
+            MessagesFormated.Item(MessageID) = New ArrayList From {Message, Messages(MessageID)(1)}
         Else
             ' Without a usable current row, no keyword is replaced and the entry stored at this
             ' index is returned.

@@ -71,7 +71,7 @@ Public Class clsConfig
 
             Me._usable = True
 
-        Else
+        End If
 
             ' Pas de configuration, on insère les valeurs par défaut
             Dim queries() As String = {"INSERT INTO mrm_config VALUES ('DefaultFadeOutTime', '0.5')", _
@@ -89,7 +89,7 @@ Public Class clsConfig
                                        "INSERT INTO mrm_config VALUES ('SoundCardUpdateInterval', '25')"}
 
             ' Erreur
-            If Not Access.MakeTransaction(queries) Then
+            If Not Me._usable AndAlso Not Access.MakeTransaction(queries) Then
                 ' This path runs when the first SELECT failed or returned no rows. The thirteen
                 ' defaults go through one transaction, and if it fails nothing is cached.
                 MessageBox.Show("Impossible d'insérer la configuration par défaut du logiciel." & Microsoft.VisualBasic.vbCrLf & Microsoft.VisualBasic.vbCrLf & Access.LastError)
@@ -177,7 +177,6 @@ Public Class clsConfig
                     Me._usable = False
                 End If
             End If
-        End If
 
     End Sub
 

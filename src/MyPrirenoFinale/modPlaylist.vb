@@ -62,7 +62,6 @@ Module modPlaylist
             cells(6) = tags.Année
             cells(7) = tags.Genre
             cells(8) = ""
-            ' The fade-out value from Nud_FadeOut is stored in column 17 of this row.
             cells(9) = False
             cells(10) = False
             cells(11) = ""
@@ -70,8 +69,9 @@ Module modPlaylist
             cells(13) = 0
             cells(14) = endP
             cells(15) = Bass.BASS_ChannelGetLength(Chan)
-            cells(16) = "<Aucune>"
-            cells(17) = Frm_Main.Nud_FadeOut.Value
+            cells(16) = Bass.BASS_ChannelGetLength(Chan)
+            cells(17) = "<Aucune>"
+            cells(18) = SetFormat(endP, Chan)
             tags.Close(True)
             Bass.BASS_StreamFree(Chan)
             Frm_Main.Playlist.Rows.Add(cells)
