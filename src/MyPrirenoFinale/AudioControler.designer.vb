@@ -878,7 +878,7 @@ Partial Class AudioControler
         Me.Label46.Name = "Label46"
         Me.Label46.Size = New System.Drawing.Size(17, 9)
         Me.Label46.TabIndex = 20
-        Me.Label46.Text = "600"
+        Me.Label46.Text = "800"
         '
         'Label45
         '

@@ -59,7 +59,7 @@ Public Class AudioControler
 	''' </summary>
 	Private Sub LoadDAMP()
 		' <add key="DAMPEnabled" value="False" />
-		If Not Config.ConfigValueExists("DAMPEnabled") Then Config("DAMPEnabled") = True
+		If Not Config.ConfigValueExists("DAMPEnabled") Then Config("DAMPEnabled") = False
 		' <add key="DAMPMaxLevel" value="2.5" />
 		If Not Config.ConfigValueExists("DAMPMaxLevel") Then Config("DAMPMaxLevel") = 2.5
 		' <add key="DAMPAddLevel" value="0.03" /> ' x le volume d'entrée

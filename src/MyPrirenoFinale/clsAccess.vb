@@ -25,7 +25,7 @@ Public Class clsAccess
         ' The path is treated as absolute when it starts with a drive letter followed by ":\" or
         ' ":/", with "\\", or with "/" (Linux). Otherwise it is resolved against the program folder,
         ' so "Database.mrm" becomes "<program folder>\Database.mrm".
-        If Not tempStr.Substring(1, 2) = ":/" AndAlso Not tempStr.Substring(1, 2) = ":\" AndAlso Not tempStr.Substring(0, 2) = "\\" AndAlso Not tempStr.StartsWith("/") Then
+        If tempStr <> Nothing AndAlso Not Mid(tempStr, 2, 2) = ":/" AndAlso Not Mid(tempStr, 2, 2) = ":\" AndAlso Not tempStr.StartsWith("\\") AndAlso Not tempStr.StartsWith("/") Then
             tempStr = My.Application.Info.DirectoryPath & "\" & tempStr
         End If
 
@@ -163,9 +163,10 @@ Public Class clsAccess
             Next
             AccCmd.Transaction.Commit()
             MakeTransaction = True
-        Catch
+        Catch ex As Exception
+            _LastError = ex.Message
             Logger.LogMessage("Erreur lors d'une requête par transaction : " & vbNewLine & _
-                                     vbTab & Access.LastError)
+                                     vbTab & ex.Message)
             AccCmd.Transaction.Rollback()
             MakeTransaction = False
         End Try

@@ -201,7 +201,8 @@ Module modPlaylist
             End If
             MajDiffInfos()
             UpdatePlaytime_Playlist()
-        Catch
+        Catch ex As Exception
+            Logger.LogMessage("Erreur lors de l'ajout du fichier " & Fichier & " :" & vbNewLine & vbTab & ex.Message)
         End Try
         'Lancement de la lecture auto (s'il y a lieu)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
@@ -366,17 +367,18 @@ Module modPlaylist
                 List.Rows.Insert(Position, cells)
                 List.Rows(Position).DefaultCellStyle.BackColor = rowColor
             End If
-            List.Rows(List.RowCount - 1).DefaultCellStyle.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Regular, GraphicsUnit.Pixel)
-            List.Rows(List.RowCount - 1).Height = CInt(Config("PlaylistFontSize") + 10)
+            List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).DefaultCellStyle.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Regular, GraphicsUnit.Pixel)
+            List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).Height = CInt(Config("PlaylistFontSize") + 10)
             If Not cells(9) Then  'RO à False par défaut
-                List.Rows(List.RowCount - 1).Cells(3).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)
-                List.Rows(List.RowCount - 1).Cells(4).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)
+                List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).Cells(3).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)
+                List.Rows(IIf(Position = -1, List.RowCount - 1, Position)).Cells(4).Style.Font = New System.Drawing.Font(FontFamily.GenericSerif, CType(Config("PlaylistFontSize"), Single), FontStyle.Bold, GraphicsUnit.Pixel)
             End If
             MajDiffInfos()
             UpdatePlaytime_Playlist()
         Catch
+            Exit Sub
         End Try
-        ' This runs after the Try block, so the flag is set whether or not the row was added.
+        ' A failure in the Try block leaves before this, so the flag is set only once the row was added.
         Access.ComplexQuery("UPDATE mrm_musiques SET inPlaylist = True WHERE IDMus = " & Values(0), 0)
         If clsAudio.isPlaying(-1) = False Then 'S'il n'y a aucune lecture
             If List.Rows.Count > 1 Then 'S'il y a plus d'un struc dans la playlist
