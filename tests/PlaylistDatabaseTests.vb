@@ -266,6 +266,8 @@ Public Class PlaylistDatabaseTests
         Tagged(folder, "A")
         Tagged(folder, "B")
         IO.File.WriteAllText(IO.Path.Combine(folder, "notes.txt"), "pas de l'audio")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "LISEZMOI"), "pas de l'audio")
+        IO.File.Move(Tagged(folder, "D"), IO.Path.Combine(folder, "D.Wav"))
         IO.Directory.CreateDirectory(IO.Path.Combine(folder, "sous-dossier"))
         Tagged(IO.Path.Combine(folder, "sous-dossier"), "C")
         fbd.SelectedPath = folder
@@ -274,8 +276,8 @@ Public Class PlaylistDatabaseTests
                                       Sub(f) f.DialogResult = Windows.Forms.DialogResult.No)
         OnUi(Sub() db.BtAddDirectory.PerformClick())
         answered.Wait()
-        Assert.Equal(2L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", folder & "%"))
-        Assert.Equal(0L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", "%notes.txt"))
+        Assert.Equal(3L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", folder & "%"))
+        Assert.Equal(0L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ? OR Fichier LIKE ?", "%notes.txt", "%LISEZMOI"))
     End Sub
 
     <Fact>

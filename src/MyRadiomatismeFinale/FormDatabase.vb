@@ -303,10 +303,9 @@ Public Class FormDatabase
             End If
             Try
                 frm_main.LblPleaseWait.Text = "Fichier " & i_atml + 1 & " sur " & i_tatml & "..."
-                ' The extension is matched as written or against the upper-cased filter, so
-                ' mixed-case extensions do not match. An empty extension is contained in any
-                ' string, so files without an extension also pass.
-                If Filter.Contains(IO.Path.GetExtension(Fichiers(i_atml))) = True Or Filter.ToUpper.Contains(IO.Path.GetExtension(Fichiers(i_atml))) = True Then
+                ' The extension, in any case, must be one of the filter's "*.ext" entries, so
+                ' files without an extension do not pass.
+                If (Filter & ";").ToUpper.Contains("*" & IO.Path.GetExtension(Fichiers(i_atml)).ToUpper & ";") = True Then
                     ' Every False return is counted, both a file already in the category and a
                     ' failed insert. The message below reports all of them as already present.
                     If AddToMusicList(Fichiers(i_atml), MAJMusics) = False Then
