@@ -48,6 +48,18 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub ATrackWithNoFadePointIsNotFadedAtItsStart()
+        AddWav("Premier - Un", 2)
+        OnUi(Sub()
+                 Main.Playlist.Rows(0).Cells(14).Value = -1L
+                 Main.Playlist.Rows(0).Cells(15).Value = -1L
+             End Sub)
+        ClickOn(Main.Btn_Play)
+        Threading.Thread.Sleep(600)
+        Assert.True(clsAudio.isPlaying())
+    End Sub
+
+    <Fact>
     Public Sub StopAfterThisTrackKeepsTheNextInThePlaylist()
         AddWav("Premier - Un", 2)
         AddWav("Second - Deux", 1)

@@ -183,7 +183,7 @@ Public Class Track
             End If
         End If
         '6) Si MustNext est vrai parce que loop ou radio Internet OU si on a passé le point de fade et qu'on ne l'a pas déjà fait
-        If MustNext = True Or (Faded = False AndAlso Position >= _FadePos) Then
+        If MustNext = True Or (Faded = False AndAlso _FadePos >= 0 AndAlso Position >= _FadePos) Then
             'Si faded=false dc premiere fois qu on teste pour FADE
             'Si point de fade est atteint >>> Fade
             Faded = True
