@@ -194,9 +194,10 @@ Public Class Audio
             End Try
 
 
-            ' A zero handle means no stream was created. The method moves on by calling itself
-            ' with no row and still reports True.
+            ' A zero handle means no stream was created. The row is removed, as above, and the
+            ' method moves on by calling itself with no row and still reports True.
             If Track(ChanTemp).Channel = 0 Then
+                RemoveFromPlaylist(If(Index >= 0, Index, 0), 0)
                 PlayNext(Nothing)
                 Return True
             End If
