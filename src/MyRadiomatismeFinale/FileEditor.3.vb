@@ -35,7 +35,7 @@ Partial Public Class FileEditor
                 cbCat.SelectedItem = Nothing
             End If
         End If
-        reader.Close()
+        If Not IsNothing(reader) Then reader.Close()
         reader = Nothing
 
         Dim bIsFlux As Boolean = values(0).StartsWith("http://")
@@ -202,6 +202,7 @@ Partial Public Class FileEditor
                 cbCat.Items.Add("#" & reader("IDCat") & " : " & reader("Nom"))
             Loop
         End If
+        If Not IsNothing(reader) Then reader.Close()
     End Sub
 
     Private Sub SetPoint(ByRef NUDH As NumericUpDown, ByRef NUDM As NumericUpDown, ByRef NUDS As NumericUpDown, ByRef NUDMS As NumericUpDown, ByVal Temps As Long, Optional ByVal isFlux As Boolean = False)
@@ -280,7 +281,7 @@ Partial Public Class FileEditor
 
     Private Sub DrawWavePosition(ByVal pos As Long, ByVal total As Long)
         'maj de l'image
-        If IsNothing(WaveForm) Or total = 0 Or pos < 0 Then PBoxWave.Image = Nothing
+        If IsNothing(WaveForm) Or total = 0 Or pos < 0 Then PBoxWave.Image = Nothing : Exit Sub
         If Not IsNothing(bitmap) Then bitmap.Dispose()
         bitmap = Nothing
         Try

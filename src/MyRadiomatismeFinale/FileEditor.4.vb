@@ -261,7 +261,7 @@ Partial Public Class FileEditor
     End Sub
 
     Private Sub sb_Pos_Scroll(sender As Object, e As ScrollEventArgs)
-        Bass.BASS_ChannelSetPosition(ChannelPreListen, CDbl(modPlaylist.PourMax(e.NewValue, 10000L, CInt(CurLength))))
+        Bass.BASS_ChannelSetPosition(ChannelPreListen, CLng(e.NewValue / 10000 * CurLength))
     End Sub
 
     Private Sub TimerProgressListen_Tick(sender As Object, e As EventArgs) Handles TimerProgressListen.Tick
