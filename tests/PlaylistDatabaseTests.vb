@@ -246,7 +246,10 @@ Public Class PlaylistDatabaseTests
         Dim db As FormDatabase = OpenDatabaseWithNewCategory()
         Dim folder As String = NewFolder()
         Dim a As String = Tagged(folder, "A"), b As String = Tagged(folder, "B")
-        Dim answered As Task = Answer(Sub(f) PickFiles(f, a, b))
+        ' A file that cannot be read is left out, and the files after it are still added.
+        Dim broken As String = IO.Path.Combine(folder, "0 illisible.wav")
+        IO.File.WriteAllText(broken, "pas de l'audio")
+        Dim answered As Task = Answer(Sub(f) PickFiles(f, broken, a, b))
         OnUi(Sub() db.BtAddFile.PerformClick())
         answered.Wait()
         Assert.Equal(2L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier = ? OR Fichier = ?", a, b))

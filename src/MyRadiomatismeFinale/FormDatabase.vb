@@ -312,10 +312,10 @@ Public Class FormDatabase
                         temp = temp + 1
                     End If
                 End If
-            Catch
-                ' Any exception moves the counter to the end, so the remaining files are skipped.
-                ' The refresh and the message below still run.
-                i_atml = i_tatml
+            Catch ex As Exception
+                ' A file that raises an exception is logged and left out; the next files are
+                ' still added.
+                Logger.LogMessage("Erreur d'ajout d'un fichier (" & Fichiers(i_atml) & ") : " & Chr(13) & Chr(10) & Chr(9) & ex.Message)
             End Try
         Next
         If MAJMusics = True Then
