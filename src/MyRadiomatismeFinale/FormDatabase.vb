@@ -261,7 +261,8 @@ Public Class FormDatabase
             ClauseSQL = " AND(" & _
                         "artiste LIKE '%" & ClauseWhere & "%' OR " & _
                         "titre LIKE '%" & ClauseWhere & "%' OR " & _
-                        "album LIKE '%" & ClauseWhere & "%'" & _
+                        "album LIKE '%" & ClauseWhere & "%' OR " & _
+                        "genre LIKE '%" & ClauseWhere & "%'" & _
                         ")"
         End If
         i_mtm = Access.ComplexQuery("SELECT COUNT(idMus) AS nbFiles FROM mrm_musiques WHERE IDCategorie=" & idCat & ClauseSQL)
@@ -281,6 +282,7 @@ Public Class FormDatabase
         ' second. For example, 17,640,000 bytes gives 100 s, shown as 00:01:40.
         chan_mtm = Bass.BASS_StreamCreate(44100, 2, BASSFlag.BASS_DEFAULT, Nothing, CType(0, System.IntPtr))
         sec = Bass.BASS_ChannelBytes2Seconds(chan_mtm, i_mtm2)
+        Bass.BASS_StreamFree(chan_mtm)
         ' The plural is added only above one, so zero reads "0 fichier".
         Lbl_InfosMusics.Text = i_mtm & " fichier" & IIf(i_mtm > 1, "s", "") & _
                                ", " & modPlaylist.SetFormat(sec, "HHMMSS")
@@ -437,9 +439,14 @@ Public Class FormDatabase
         ShowPleaseWait(True, True)
         Application.DoEvents()
 
-        ' The "*" pattern takes every file, and AddToMusicList filters by extension. An exception
-        ' from GetFiles is not caught here.
-        Dim Playlist As String() = IO.Directory.GetFiles(directory, "*", IIf(rep = Windows.Forms.DialogResult.Yes, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+        ' The "*" pattern takes every file, and AddToMusicList filters by extension. When GetFiles
+        ' fails (a protected subfolder), the error is shown and no file is added.
+        Dim Playlist As String() = Nothing
+        Try
+            Playlist = IO.Directory.GetFiles(directory, "*", IIf(rep = Windows.Forms.DialogResult.Yes, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+        Catch ex As Exception
+            MessageBox.Show("Impossible de parcourir le dossier :" & Chr(13) & Chr(10) & ex.Message)
+        End Try
         ' False skips the per-file label and refresh. The grid is reloaded once below.
         AddToMusicList(Playlist, False)
 
@@ -488,7 +495,7 @@ Public Class FormDatabase
     End Sub
 
     Private Sub BtRenCat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtRenCat.Click
-        If dgv_categories.Rows.Count = 0 Then : Exit Sub : End If
+        If dgv_categories.SelectedRows.Count = 0 Then : Exit Sub : End If
         RenameCategorie(dgv_categories.SelectedRows.Item(0).Index)
     End Sub
 
