@@ -38,7 +38,7 @@ Public Class CueLevels
 
         Dim aboveFound As Boolean = False
         Dim dBNow As Double
-        Static RetVar As Long = Bass.BASS_ChannelGetLength(Channel)
+        Dim RetVar As Long = Bass.BASS_ChannelGetLength(Channel)
         Static Live As Boolean = True
         Static Le_Config As Double = Convert.ToDouble(Config.Item("DetectCueOutLevel")) ' Because for some reason getting it from the datagrid every time breaks my app.
         aboveFound = False
@@ -66,6 +66,12 @@ Public Class CueLevels
         Return RetVar
 
     End Function
+
+    Protected Overrides Sub Finalize()
+        ' The decode stream the filename constructor opened is freed with the instance.
+        If CreatedHere Then Bass.BASS_StreamFree(Channel)
+        MyBase.Finalize()
+    End Sub
 
     Private Function GetDB(ByVal Level As Integer) As Double
         Return Utils.LevelToDB((Utils.LowWord32(Level) + Utils.HighWord32(Level)) \ 2, 32768)
