@@ -250,7 +250,10 @@ Public Class PlaylistDatabaseTests
         Dim db As FormDatabase = OpenDatabaseWithNewCategory()
         Dim folder As String = NewFolder()
         Dim a As String = Tagged(folder, "A"), b As String = Tagged(folder, "B")
-        Dim answered As Task = Answer(Sub(f) PickFiles(f, a, b))
+        ' A file that cannot be read is left out, and the files after it are still added.
+        Dim broken As String = IO.Path.Combine(folder, "0 illisible.wav")
+        IO.File.WriteAllText(broken, "pas de l'audio")
+        Dim answered As Task = Answer(Sub(f) PickFiles(f, broken, a, b))
         OnUi(Sub() db.BtAddFile.PerformClick())
         answered.Wait()
         Assert.Equal(2L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier = ? OR Fichier = ?", a, b))
@@ -270,6 +273,8 @@ Public Class PlaylistDatabaseTests
         Tagged(folder, "A")
         Tagged(folder, "B")
         IO.File.WriteAllText(IO.Path.Combine(folder, "notes.txt"), "pas de l'audio")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "LISEZMOI"), "pas de l'audio")
+        IO.File.Move(Tagged(folder, "D"), IO.Path.Combine(folder, "D.Wav"))
         IO.Directory.CreateDirectory(IO.Path.Combine(folder, "sous-dossier"))
         Tagged(IO.Path.Combine(folder, "sous-dossier"), "C")
         fbd.SelectedPath = folder
@@ -278,8 +283,8 @@ Public Class PlaylistDatabaseTests
                                       Sub(f) f.DialogResult = Windows.Forms.DialogResult.No)
         OnUi(Sub() db.BtAddDirectory.PerformClick())
         answered.Wait()
-        Assert.Equal(2L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", folder & "%"))
-        Assert.Equal(0L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", "%notes.txt"))
+        Assert.Equal(3L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ?", folder & "%"))
+        Assert.Equal(0L, Count("SELECT COUNT(IDMus) FROM mrm_musiques WHERE Fichier LIKE ? OR Fichier LIKE ?", "%notes.txt", "%LISEZMOI"))
     End Sub
 
     <Fact>
