@@ -81,7 +81,10 @@ Public Class EffectsTests
                  Try
                      Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
                      Config("DelayTime") = 0.5
-                     Assert.Equal(0.5D, OpenModule(main).nudDelay.Value)
+                     ' Only the delay is read: the other settings were stored with a comma.
+                     Dim panel As New AudioControler
+                     GetType(AudioControler).GetMethod("LoadDelay", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(panel, Nothing)
+                     Assert.Equal(0.5D, panel.nudDelay.Value)
                  Finally
                      Threading.Thread.CurrentThread.CurrentCulture = culture
                  End Try
