@@ -56,11 +56,15 @@ Public Class RotationEventsTests
         Dim list As String = "Grille " & Guid.NewGuid.ToString("N").Substring(0, 8)
         ' Two hours far from now, so that the grid starts no rotation during the tests.
         Dim h As Integer = (Now.Hour + 12) Mod 23
+        Dim offUi As Boolean = False
         OnUi(Sub()
                  RotationRule.AddList(list)
                  ClickOn(main.PictureBox2)
+                 ' The day is loaded in the background: its cells must still go into the grid on the window's thread.
+                 AddHandler RRules.DgvRules.RowsAdded, Sub(s, e) AddHandler RRules.DgvRules.Rows(e.RowIndex).Cells.CollectionChanged, Sub() offUi = offUi Or main.InvokeRequired
              End Sub)
         Assert.True(WaitFor(Function() RRules.DgvRules.Rows.Count = 4 AndAlso RRules.lblMin45.Visible))
+        Assert.False(offUi, "The grid's cells were changed from the loading thread.")
         OnUi(Sub()
                  Dim grid As DataGridView = RRules.DgvRules
                  grid.ClearSelection()

@@ -31,9 +31,11 @@ Public Class RotationGrille
         ' This text is compared literally elsewhere to mean "no rule", so every copy must match
         ' exactly.
         cbRotations.Items.Add("<Pas de rotation>")
-        For i = 0 To al.Count - 1
-            cbRotations.Items.Add(al(i)(1))
-        Next
+        If Not IsNothing(al) Then
+            For i = 0 To al.Count - 1
+                cbRotations.Items.Add(al(i)(1))
+            Next
+        End If
         cbRotations.SelectedIndex = -1
     End Sub
 
@@ -115,9 +117,12 @@ Public Class RotationGrille
                 End Try
 
                 ' Mono's cell setter inserts the new cell at j instead of replacing the old one, so the
-                ' old one is taken out first and each row keeps its 24 cells.
-                DgvRules.Rows(k).Cells.RemoveAt(j)
-                DgvRules.Rows(k).Cells(j) = cbc
+                ' old one is taken out first and each row keeps its 24 cells. Like the row, the cell
+                ' is put in the grid through Invoke.
+                Invoke(New MethodInvoker(Sub()
+                                             DgvRules.Rows(k).Cells.RemoveAt(j)
+                                             DgvRules.Rows(k).Cells(j) = cbc
+                                         End Sub))
 
             Next
         Next
@@ -193,7 +198,7 @@ Public Class RotationGrille
         If isChanging Then Exit Sub
         If DgvRules.SelectedCells.Count = 0 Then Exit Sub
 
-        For k = 0 To DgvRules.SelectedCells.Count - 1
+        For k As Integer = 0 To DgvRules.SelectedCells.Count - 1
             With DgvRules.SelectedCells(k)
                 If Not cbRotations.SelectedItem = "<Pas de rotation>" Then
                     tabStr = RotationRule.GetList(cbRotations.SelectedItem)
