@@ -102,6 +102,25 @@ Public Class RotationEventsTests
     End Sub
 
     <Fact>
+    Public Sub ListsLookedUpAndActionsAppendedOneByOne()
+        Program()
+        Dim list As String = "Ajouts " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        OnUi(Sub()
+                 Assert.Null(RotationRule.GetList(list))
+                 RotationRule.AddList(list)
+                 Dim id As Integer = CInt(RotationRule.GetList(list)(0))
+                 Assert.Null(RotationRule.GetList(id + 1))
+                 ' By name while the list has no rule yet, then by ID, then by name: each goes after the others.
+                 Assert.True(RotationRule.InsertIntoList(list, "Add(A)"))
+                 Assert.True(RotationRule.InsertIntoList(id, "Add(B)"))
+                 Assert.True(RotationRule.InsertIntoList(id, "Add(C)"))
+                 Assert.True(RotationRule.InsertIntoList(list, "Add(D)"))
+                 Assert.Equal({"Add(A)", "Add(B)", "Add(C)", "Add(D)"}, RotationRule.GetRules(list))
+                 Assert.Equal(4L, CLng(Access.ParameterQuery("SELECT COUNT(DISTINCT ActionNumber) FROM mrm_rotation_rules WHERE IDList = ?", id)))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EventSavedInTheEditorFiresOnceAtItsTime()
         Dim main As Frm_Main = Program()
         Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)

@@ -47,7 +47,7 @@ Public Class clsRotationRules
     End Function
 
     ''' <summary>
-    ''' Returns ID, name and colour from the first matching row.
+    ''' Returns ID, name and colour from the first matching row; Nothing when no list matches.
     ''' </summary>
     Public Function GetList(ByVal NomListe As String) As String()
 
@@ -58,7 +58,7 @@ Public Class clsRotationRules
 
         Else
 
-            Me.reader.Read()
+            If Not Me.reader.Read() Then Return Nothing
             Dim RetList(2) As String
             With Me.reader
                 RetList(0) = .Item(0)
@@ -80,7 +80,7 @@ Public Class clsRotationRules
 
         Else
 
-            Me.reader.Read()
+            If Not Me.reader.Read() Then Return Nothing
             Dim RetList(2) As String
             With Me.reader
                 RetList(0) = .Item(0)
@@ -282,8 +282,9 @@ Public Class clsRotationRules
 
         Me.reader = Access.ComplexQuery("SELECT l.IDList, COUNT(r.IDRule) " & _
                                         "FROM mrm_rotations_lists AS l " & _
-                                        "INNER JOIN mrm_rotation_rules AS r ON r.IDList = l.IDList " & _
-                                        "WHERE l.Nom = '" & clsAccess.EscapeCharacters(NomListe) & "'")
+                                        "LEFT JOIN mrm_rotation_rules AS r ON r.IDList = l.IDList " & _
+                                        "WHERE l.Nom = '" & clsAccess.EscapeCharacters(NomListe) & "' " & _
+                                        "GROUP BY l.IDList")
         If Not IsNothing(Me.reader) AndAlso Me.reader.HasRows Then
             Me.reader.Read()
         Else
@@ -297,7 +298,7 @@ Public Class clsRotationRules
 
     Public Function InsertIntoList(ByVal IDListe As Integer, ByVal Action As String) As Boolean
 
-        Return Access.ComplexQuery("INSERT INTO mrm_rotation_rules (IDList, `Action`, ActionNumber) VALUES (" & IDListe & ", '" & clsAccess.EscapeCharacters(Action) & "', " & (Me.i + 1) & ")")
+        Return Access.ComplexQuery("INSERT INTO mrm_rotation_rules (IDList, `Action`, ActionNumber) VALUES (" & IDListe & ", '" & clsAccess.EscapeCharacters(Action) & "', " & (CountRules(IDListe) + 1) & ")")
 
     End Function
 
