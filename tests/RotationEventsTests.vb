@@ -20,8 +20,9 @@ Public Class RotationEventsTests
         Dim list As String = "Rotation " & IO.Path.GetFileNameWithoutExtension(wav)
         OnUi(Sub()
                  Access.ParameterQuery("INSERT INTO mrm_categories (Nom, Couleur) VALUES (?, -1)", cat)
+                 ' No artist and no album (NULL): the track takes no repeat limit.
                  Access.ParameterQuery("INSERT INTO mrm_musiques (Fichier, Artiste, Titre, Album, IDCategorie, LastPlayed, EndPos) " &
-                                       "SELECT ?, '', 'Titre', '', IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, cat)
+                                       "SELECT ?, NULL, 'Titre', NULL, IDCat, '1899-12-30 00:00:00', 0 FROM mrm_categories WHERE Nom = ?", wav, cat)
                  main.Playlist.Rows.Clear()
 
                  ClickOn(main.PictureBox2)

@@ -287,8 +287,8 @@ Public Class clsRotationEngine
         ' An ID that finds no row fails the check.
         If Not musicReader Is Nothing AndAlso musicReader.HasRows Then
             musicReader.Read()
-            Artist = musicReader.GetString(0)
-            Album = musicReader.GetString(1)
+            Artist = Access.VerifyValue(musicReader(0))
+            Album = Access.VerifyValue(musicReader(1))
             isJingle = musicReader.GetBoolean(2)
         Else
             Return False
@@ -431,11 +431,12 @@ Public Class clsRotationEngine
         ' "Add(MusicFromDatabase)" gives "Add" and "MusicFromDatabase". A rule with no "(" makes
         ' IndexOf return -1, so Substring throws.
         strOperation = strTemp.Substring(0, strTemp.IndexOf("("))
-        strFile = strTemp.Replace(strOperation, Nothing)
+        strFile = strTemp.Substring(strOperation.Length)
         strFile = strFile.Substring(1, strFile.Length - 2)
 
         ' Chr(5) separates fields. A third field is the length passed when a stream is added, and
         ' -1 means unknown.
+        l = -1
         If Not strFile.IndexOf(Chr(5)) <= 0 Then
             tempTab = strFile.Split(Chr(5))
 
@@ -470,7 +471,8 @@ Public Class clsRotationEngine
 
                     Try
                         tempObject = SelectRandomFile(False)
-                    Catch
+                    Catch ex As Exception
+                        Logger.LogMessage("Erreur de rotation : " & ex.Message)
                         tempObject = Nothing
                     End Try
 
@@ -489,6 +491,7 @@ Public Class clsRotationEngine
                     Try
                         tempObject = SelectRandomFile(True)
                     Catch ex As Exception
+                        Logger.LogMessage("Erreur de rotation : " & ex.Message)
                         tempObject = Nothing
                     End Try
 
@@ -509,7 +512,8 @@ Public Class clsRotationEngine
 
                     Try
                         tempObject = SelectFileFromCat(strFile)
-                    Catch
+                    Catch ex As Exception
+                        Logger.LogMessage("Erreur de rotation : " & ex.Message)
                         tempObject = Nothing
                     End Try
 
