@@ -138,10 +138,43 @@ Public Class RotationEventsTests
                      .BtSave.PerformClick()
                  End With
              End Sub)
+        ' The window is busy across the event's second, so no tick of the check falls in it.
+        Dim second As Date = fireAt.AddTicks(-(fireAt.Ticks Mod TimeSpan.TicksPerSecond))
+        Threading.Thread.Sleep(Math.Max(0, CInt((second - Now).TotalMilliseconds) - 300))
+        OnUi(Sub() Threading.Thread.Sleep(CInt((second.AddMilliseconds(1300) - Now).TotalMilliseconds)))
         Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 10000), "The event did not add its file.")
         Threading.Thread.Sleep(2000)
         OnUi(Sub()
                  Assert.Equal(1, RowsOf(main, wav))
+                 main.Playlist.Rows.Clear()
+                 ShowTab(1)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEventThatFailsLeavesTheOthersOfItsSecondToRun()
+        Dim main As Frm_Main = Program()
+        Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)
+        Dim fireAt As Date = Now.AddSeconds(3)
+        OnUi(Sub()
+                 main.Playlist.Rows.Clear()
+                 ClickOn(main.PictureBox4)
+                 ' First by priority: a file deleted since, to be played at once, which fails.
+                 For Each f As String In {wav & ".absent.wav", wav}
+                     With EventsMngr
+                         .BtNewEvent.PerformClick()
+                         .dtpDay.Value = fireAt
+                         .dtpHour.Value = fireAt
+                         .nudPriority.Value = If(f = wav, 0, 1)
+                         .chkPlayNow.Checked = f <> wav
+                         .lbFiles.Items.Add(f)
+                         .BtSave.PerformClick()
+                     End With
+                 Next
+             End Sub)
+        Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 10000), "The event after the failed one did not add its file.")
+        Assert.False(EventsManager.IsAnEventRuning)
+        OnUi(Sub()
                  main.Playlist.Rows.Clear()
                  ShowTab(1)
              End Sub)

@@ -126,7 +126,7 @@ Public Class clsEvent
                         End If
                         Dim d As DateTime = EventReader.GetString(3)
                         ' Times are stored without zero padding, so 09:05:00 becomes "9:5:0".
-                        ' LoopCheck builds its string in this same format.
+                        ' LoopCheck reads them back with TimeSpan.Parse.
                         Me.Hours(DatePart(DateInterval.Weekday, EventReader.GetDateTime(2), Microsoft.VisualBasic.FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1)).Add(d.Hour & ":" & d.Minute & ":" & d.Second)
                     End If
                 End If
@@ -135,6 +135,7 @@ Public Class clsEvent
             Loop
             EventReader.Close() : EventReader = Nothing
         Else
+            If EventReader IsNot Nothing Then EventReader.Close()
             Throw New System.Exception("Impossible de récupérer les informations de l'évènement #" & Me.ID & ".")
         End If
     End Sub

@@ -12,6 +12,7 @@ Public Class clsEventManager
     Private EventList As New Dictionary(Of String, clsEvent)
     Private _numEventsRuning As Integer = 0
     Private _checkTimer As New Timer
+    Private _lastCheck As Date = Now
 #End Region
 
 #Region "Propriétés"
@@ -51,6 +52,8 @@ Public Class clsEventManager
                 End Try
             Loop
             EventsReader.Close() : EventsReader = Nothing
+        ElseIf EventsReader IsNot Nothing Then
+            EventsReader.Close()
         End If
     End Sub
     Public Sub Add(ByVal IDEvent As String)
@@ -71,21 +74,27 @@ Public Class clsEventManager
         End If
     End Sub
     Private Sub LoopCheck()
+        ' The time is read once per check. An event is due when its time falls after the previous
+        ' check and up to this one, so a late tick that skips its second still runs it, once.
+        Dim dtNow As Date = Now, dtLast As Date = Me._lastCheck
+        Me._lastCheck = dtNow
         If Me.EventList.Count = 0 Then Exit Sub
         ' This uses the same weekday numbering as clsEvent.LoadEvent, with Monday as 1.
-        Dim dtINow As Integer = DatePart(DateInterval.Weekday, Now, Microsoft.VisualBasic.FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1)
-        ' Events match only when the current second equals their time exactly, compared as text.
+        Dim dtINow As Integer = DatePart(DateInterval.Weekday, dtNow, Microsoft.VisualBasic.FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1)
         Dim SomeEvent = From theEvent In Me.EventList
-                        Where theEvent.Value.Once = True AndAlso theEvent.Value.DateOnce.ToLongDateString & " " & theEvent.Value.DateOnce.ToLongTimeString = Now.ToLongDateString & " " & Now.ToLongTimeString OrElse _
-                            theEvent.Value.Once = False AndAlso theEvent.Value.Hours.ContainsKey(dtINow) AndAlso theEvent.Value.Hours(dtINow).Any(Function(hour) hour = Now.TimeOfDay.Hours & ":" & Now.TimeOfDay.Minutes & ":" & Now.TimeOfDay.Seconds)
+                        Where theEvent.Value.Once = True AndAlso theEvent.Value.DateOnce > dtLast AndAlso theEvent.Value.DateOnce <= dtNow OrElse _
+                            theEvent.Value.Once = False AndAlso theEvent.Value.Hours.ContainsKey(dtINow) AndAlso theEvent.Value.Hours(dtINow).Any(Function(hour) dtNow.Date.Add(TimeSpan.Parse(hour)) > dtLast AndAlso dtNow.Date.Add(TimeSpan.Parse(hour)) <= dtNow)
                         Order By theEvent.Value.Priority Descending
-        ' The query runs here. Higher Priority events execute first.
-        Try
-            For Each kvp As KeyValuePair(Of String, clsEvent) In SomeEvent
+        ' The query runs here. Higher Priority events execute first. An event that fails is logged
+        ' and counted as finished, and the next ones still run.
+        For Each kvp As KeyValuePair(Of String, clsEvent) In SomeEvent
+            Try
                 kvp.Value.ExecuteEvent()
-            Next
-        Catch
-        End Try
+            Catch ex As Exception
+                Logger.LogMessage("Erreur d'exécution de l'évènement #" & kvp.Key & " : " & ex.Message)
+                EventFinished(kvp.Key)
+            End Try
+        Next
     End Sub
     Private Sub EventActivated(ByVal IDEvent As String)
         ' Interlocked keeps the count consistent. IsAnEventRuning is true between EventActivated
