@@ -180,4 +180,18 @@ Public Class RotationEventsTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AnEventFromBeforePrioritiesIsLoaded()
+        Program()
+        Dim id As String = Guid.NewGuid.ToString("N")
+        OnUi(Sub()
+                 ' A database from before priorities gets the column at start, empty in its rows.
+                 Access.ParameterQuery("INSERT INTO mrm_events (IDEvent, Nom, `Once`, `Day`, `Hour`, `Type`, `Data`, ShowInEditor, Priority) " &
+                                       "VALUES (?, 'Ancien', ?, ?, '10:0:0', 'ADD_FILES', ?, ?, NULL)", id, True, Today.AddDays(-1), "0" & Chr(11) & "0" & Chr(11) & "0" & Chr(11) & "0" & Chr(11) & vbTab, False)
+                 EventsManager.Add(id)
+                 Assert.Equal("Ancien", EventsManager(id).Nom)
+                 EventsManager.Remove(id)
+             End Sub)
+    End Sub
+
 End Class

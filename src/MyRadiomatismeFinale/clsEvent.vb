@@ -109,7 +109,7 @@ Public Class clsEvent
             Do While EventReader.Read
                 Me.Nom = EventReader.GetString(0)
                 Me.Once = EventReader.GetBoolean(1)
-                Me.Priority = EventReader(6)
+                If EventReader.IsDBNull(6) = False Then Me.Priority = EventReader(6) Else Me.Priority = 0
                 If Me.Once = True Then
                     Dim d As Date = EventReader.GetDateTime(2)
                     ' If the Hour text does not parse, t stays at Date.MinValue and the event runs
