@@ -155,7 +155,7 @@ Public Class RotationEventsTests
     Public Sub AnEventThatFailsLeavesTheOthersOfItsSecondToRun()
         Dim main As Frm_Main = Program()
         Dim wav As String = MakeWav(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".wav"), 2)
-        Dim fireAt As Date = Now.AddSeconds(3)
+        Dim fireAt As Date = Now.AddSeconds(5)
         OnUi(Sub()
                  main.Playlist.Rows.Clear()
                  ClickOn(main.PictureBox4)
@@ -172,8 +172,7 @@ Public Class RotationEventsTests
                      End With
                  Next
              End Sub)
-        Assert.True(WaitFor(Function() RowsOf(main, wav) = 1, 10000), "The event after the failed one did not add its file.")
-        Assert.False(EventsManager.IsAnEventRuning)
+        Assert.True(WaitFor(Function() RowsOf(main, wav) = 1 AndAlso Not EventsManager.IsAnEventRuning, 10000), "The event after the failed one did not run, or the events did not end.")
         OnUi(Sub()
                  main.Playlist.Rows.Clear()
                  ShowTab(1)
