@@ -109,7 +109,7 @@ Public Class clsEvent
             Do While EventReader.Read
                 Me.Nom = EventReader.GetString(0)
                 Me.Once = EventReader.GetBoolean(1)
-                Me.Priority = EventReader(6)
+                If EventReader.IsDBNull(6) = False Then Me.Priority = EventReader(6) Else Me.Priority = 0
                 If Me.Once = True Then
                     Dim d As Date = EventReader.GetDateTime(2)
                     ' If the Hour text does not parse, t stays at Date.MinValue and the event runs
@@ -126,7 +126,7 @@ Public Class clsEvent
                         End If
                         Dim d As DateTime = EventReader.GetString(3)
                         ' Times are stored without zero padding, so 09:05:00 becomes "9:5:0".
-                        ' LoopCheck builds its string in this same format.
+                        ' LoopCheck reads them back with TimeSpan.Parse.
                         Me.Hours(DatePart(DateInterval.Weekday, EventReader.GetDateTime(2), Microsoft.VisualBasic.FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1)).Add(d.Hour & ":" & d.Minute & ":" & d.Second)
                     End If
                 End If
@@ -135,6 +135,7 @@ Public Class clsEvent
             Loop
             EventReader.Close() : EventReader = Nothing
         Else
+            If EventReader IsNot Nothing Then EventReader.Close()
             Throw New System.Exception("Impossible de récupérer les informations de l'évènement #" & Me.ID & ".")
         End If
     End Sub
