@@ -3,6 +3,12 @@ Imports System.Data.OleDb
 ''' <summary>The database through clsAccess and clsConfig, on a fresh copy of the shipped database.</summary>
 Public Class DatabaseTests
 
+    Public Sub New()
+        ' The program starts first, so the globals' module (and its file dialogs) is made on its
+        ' window's thread, as when it starts itself.
+        Program()
+    End Sub
+
     Private Shared Function OpenFresh() As clsAccess
         If Logger Is Nothing Then Logger = New ErrorLog(IO.Path.Combine(IO.Path.GetTempPath(), "mrm-tests.log"))
         NewDatabasePath()
