@@ -72,7 +72,7 @@ Public Class EventManager
             If Jours.Count = 0 Then Jours.Add(DBNull.Value)
         End If
 
-        ' Heure sans zéros de tête, comme clsEvent et LoopCheck la comparent.
+        ' Heure sans zéros de tête, comme clsEvent la garde et LoopCheck la lit.
         Dim Heure As String = dtpHour.Value.Hour & ":" & dtpHour.Value.Minute & ":" & dtpHour.Value.Second
         Access.ParameterQuery("DELETE FROM mrm_events WHERE IDEvent = ?", ID)
         For Each Jour As Object In Jours
