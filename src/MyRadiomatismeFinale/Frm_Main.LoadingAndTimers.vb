@@ -7,7 +7,7 @@ Imports System.Net.Mail
 Imports Un4seen.Bass
 Imports Un4seen.Bass.AddOn.Mix
 Imports Un4seen.Bass.AddOn.Fx
-Imports My_Radiomatisme_Finale_Controls
+Imports MyRadiomatismeFinale.Controls
 
 
 Namespace MyRadiomatismeFinale
