@@ -14,8 +14,8 @@ Public Class Audio
 
     Dim myEnumerator As System.Collections.IDictionaryEnumerator
 
-    Dim strfilt_1 As String
-    Dim strfilt_2 As String
+    Dim strPluginFile As String
+    Dim strFilter As String
     Dim C As Double
 
     Public mustStopAtEnd As Boolean
@@ -122,7 +122,7 @@ Public Class Audio
     ''' A null path returns the invalid handle 0. With the default Offset and Length, the length
     ''' passed is 0, which BASS treats as "to the end of the file".
     ''' </summary>
-    Public Function LoadFile(ByVal fichier As String, Optional ByVal Offset As Integer = 0, Optional ByVal Length As Integer = 0, Optional ByVal flags As BASSFlag = 262400) As Integer
+    Public Function LoadFile(ByVal fichier As String, Optional ByVal Offset As Integer = 0, Optional ByVal Length As Integer = 0, Optional ByVal flags As BASSFlag = BASSFlag.BASS_STREAM_AUTOFREE Or BASSFlag.BASS_SAMPLE_FLOAT) As Integer
         If fichier Is Nothing Then
             Return 0
         ElseIf fichier.ToLower.StartsWith("http://") Then
@@ -132,7 +132,7 @@ Public Class Audio
         End If
     End Function
 
-    Public Function LoadFile(ByVal Row As DataGridViewRow, Optional ByVal Offset As Long = 0, Optional ByVal Length As Long = 0, Optional ByVal flags As BASSFlag = 262400) As Integer
+    Public Function LoadFile(ByVal Row As DataGridViewRow, Optional ByVal Offset As Long = 0, Optional ByVal Length As Long = 0, Optional ByVal flags As BASSFlag = BASSFlag.BASS_STREAM_AUTOFREE Or BASSFlag.BASS_SAMPLE_FLOAT) As Integer
         ' The row's Offset and Length are not passed on; the whole file in column 2 is loaded from
         ' the start.
         Return LoadFile(Row.Cells(2).Value, 0, 0, flags)
@@ -336,21 +336,21 @@ Public Class Audio
 
     End Function
 
-    Private Function MakeRotationEvents(ByVal File As String) As Boolean
-        If File = "Start" Then
+    Private Function MakeRotationEvents(ByVal Command As String) As Boolean
+        If Command = "Start" Then
             ' "Start" is allowed only when nothing plays, and "Stop" stops both slots. Any other
             ' value returns False.
             If isPlaying() Then
-                Return Not CBool(True)
+                Return False
             Else
-                Return CBool(True)
+                Return True
             End If
-        ElseIf File = "Stop" Then
+        ElseIf Command = "Stop" Then
             Stopper(Track(0).Channel, Track(1).Channel)
-            Return CBool(True)
+            Return True
         End If
 
-        Return CBool(False)
+        Return False
     End Function
 
     Private Sub TimerLiner_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLiner.Tick
@@ -549,20 +549,20 @@ Public Class Audio
         If Not IsNothing(strPlugins) Then
             myEnumerator = strPlugins.GetEnumerator()
 
-            strfilt_2 = Utils.BASSAddOnGetSupportedFileExtensions("bass.dll")
+            strFilter = Utils.BASSAddOnGetSupportedFileExtensions("bass.dll")
             While myEnumerator.MoveNext()
-                strfilt_1 = myEnumerator.Value
+                strPluginFile = myEnumerator.Value
 
                 ' Only the file name after the last backslash is passed, and each plugin's
                 ' extensions are appended after a ";".
-                strfilt_2 = strfilt_2 & ";" & Utils.BASSAddOnGetSupportedFileExtensions(strfilt_1.Substring(strfilt_1.LastIndexOf("\") + 1))
+                strFilter = strFilter & ";" & Utils.BASSAddOnGetSupportedFileExtensions(strPluginFile.Substring(strPluginFile.LastIndexOf("\") + 1))
             End While
-            Return strfilt_2
+            Return strFilter
         End If
 
         ' return saved bass.dll filter
-        strfilt_2 = Utils.BASSAddOnGetSupportedFileExtensions("bass.dll")
-        Return strfilt_2
+        strFilter = Utils.BASSAddOnGetSupportedFileExtensions("bass.dll")
+        Return strFilter
     End Function
 
     Public Function VerifyExtension(ByVal fichier As String) As Boolean
@@ -580,14 +580,14 @@ Public Class Audio
         If NumChan = -1 Then NumChan = CurrentChannel
 
         If IsNothing(Track(NumChan)) Then
-            Return CBool(False)
+            Return False
         Else
             ' Paused and stalled channels count as playing here; only the stopped state returns
             ' False.
             If Bass.BASS_ChannelIsActive(Track(NumChan).Channel) = BASSActive.BASS_ACTIVE_STOPPED Then
-                Return CBool(False)
+                Return False
             Else
-                Return CBool(True)
+                Return True
             End If
         End If
     End Function
@@ -595,12 +595,12 @@ Public Class Audio
     Public Function isPlaying(ByVal Channel As Long) As Boolean
         ' Handle 0 returns False without calling BASS.
         If Channel = 0 Then
-            Return CBool(False)
+            Return False
         Else
             If Bass.BASS_ChannelIsActive(Channel) = BASSActive.BASS_ACTIVE_STOPPED Then
-                Return CBool(False)
+                Return False
             Else
-                Return CBool(True)
+                Return True
             End If
         End If
     End Function
@@ -608,13 +608,13 @@ Public Class Audio
     Public Sub RecreateChannelOperations()
         'Recreate a new Byte Buffer stream
         Bass.BASS_StreamFree(ChanForOperations)
-        ChanForOperations = Bass.BASS_StreamCreate(44100, 2, 0, Nothing, IntPtr.Zero)
+        ChanForOperations = Bass.BASS_StreamCreate(44100, 2, BASSFlag.BASS_DEFAULT, Nothing, IntPtr.Zero)
     End Sub
 
     Public Shared Function Bytes2Seconds(ByVal Bytes As Long) As Single
-        ' With flags 0 the temporary stream is 16-bit stereo at 44100 Hz, so 176,400 bytes make
+        ' With BASS_DEFAULT flags the temporary stream is 16-bit stereo at 44100 Hz, so 176,400 bytes make
         ' one second. For example, 352,800 bytes gives 2.0.
-        Dim Channel As Integer = Bass.BASS_StreamCreate(44100, 2, 0, Nothing, IntPtr.Zero)
+        Dim Channel As Integer = Bass.BASS_StreamCreate(44100, 2, BASSFlag.BASS_DEFAULT, Nothing, IntPtr.Zero)
         Bytes2Seconds = Bass.BASS_ChannelBytes2Seconds(Channel, Bytes)
         Bass.BASS_StreamFree(Channel)
     End Function

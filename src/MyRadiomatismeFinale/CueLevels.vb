@@ -36,27 +36,27 @@ Public Class CueLevels
 
     Public Function CueOut() As Long
 
-        Dim aboveFound As Boolean = False
+        Dim belowFound As Boolean = False
         Dim dBNow As Double
         Dim RetVar As Long = Bass.BASS_ChannelGetLength(Channel)
         Static Live As Boolean = True
-        Static Le_Config As Double = Convert.ToDouble(Config.Item("DetectCueOutLevel")) ' Because for some reason getting it from the datagrid every time breaks my app.
-        aboveFound = False
+        Static CueOutLevel As Double = Convert.ToDouble(Config.Item("DetectCueOutLevel")) ' Because for some reason getting it from the datagrid every time breaks my app.
+        belowFound = False
         Dim position As Long
         While Bass.BASS_ChannelIsActive(Channel) = BASSActive.BASS_ACTIVE_PLAYING
             Bass.BASS_ChannelGetData(Channel, Buffer, Buffer.Length)
             dBNow = GetDB(Bass.BASS_ChannelGetLevel(Channel))
 
-            If dBNow < Le_Config Then
-                If aboveFound = False Then
+            If dBNow < CueOutLevel Then
+                If belowFound = False Then
 
                     ' our value is below our treshhold (value.Item"DetectCueOutLevel")
                     RetVar = Bass.BASS_ChannelGetPosition(Channel)
-                    aboveFound = True
+                    belowFound = True
                 End If
             Else
                 'We ran into the beginning of the last peak: the quiet part before it was not the end
-                aboveFound = False
+                belowFound = False
                 ' (the level read past the end, -1, is no peak)
                 If Bass.BASS_ChannelIsActive(Channel) = BASSActive.BASS_ACTIVE_PLAYING Then RetVar = Bass.BASS_ChannelGetLength(Channel)
             End If

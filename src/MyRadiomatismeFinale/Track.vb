@@ -79,8 +79,7 @@ Public Class Track
         _Channel = clsAudio.LoadFile(Fichier, 0, 0, Flags)
         _isLiner = isLiner
         If _Channel = Nothing Then Throw New Exception("Fichier incorrect. Non géré.")
-        Dim tempFlag As Boolean = BassTags.BASS_TAG_GetFromFile(Channel, _Tags)
-        If tempFlag = False Then Throw New Exception("Fichier incorrect. Non géré.")
+        If BassTags.BASS_TAG_GetFromFile(Channel, _Tags) = False Then Throw New Exception("Fichier incorrect. Non géré.")
         _Row = Row
         If isLiner Then Exit Sub
         Timer_MixFade.Interval = 50
