@@ -99,15 +99,15 @@ Public Class AudioControler
 		If isLoading Then Exit Sub
 		Config("DAMPMaxLevel") = sender.Value
 	End Sub
-	Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPAdd.ValueChanged
+	Private Sub nudDAMPAdd_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPAdd.ValueChanged
 		If isLoading Then Exit Sub
 		Config("DAMPAddLevel") = sender.Value
 	End Sub
-	Private Sub NumericUpDown4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPLost.ValueChanged
+	Private Sub nudDAMPLost_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPLost.ValueChanged
 		If isLoading Then Exit Sub
 		Config("DAMPSubLevelSmall") = sender.Value
 	End Sub
-	Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPHighLost.ValueChanged
+	Private Sub nudDAMPHighLost_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudDAMPHighLost.ValueChanged
 		If isLoading Then Exit Sub
 		Config("DAMPSubLevelHigh") = sender.Value
 	End Sub

@@ -186,8 +186,8 @@ Public Class BroadcastManager
                     ActiveUnactiveAll(selectedID, False) 'Désactive le controle Interface
                     Try
                         temp_Broadcaster.StartBroadcast(ChannelMix, True)
-                    Catch stopexception As Exception
-                        MessageBox.Show(stopexception.Message, "Diffusion sur Internet")
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "Diffusion sur Internet")
                         ActiveUnactiveAll(selectedID, True)
                     End Try
                 Else
@@ -258,7 +258,7 @@ Public Class BroadcastManager
     End Sub
 #End Region
 
-    Private Sub Panel1_Paint(sender As System.Object, e As System.EventArgs) Handles Panel1.Click
+    Private Sub Panel1_Click(sender As System.Object, e As System.EventArgs) Handles Panel1.Click
         ' Clicking the panel's empty area takes focus away from any field.
         sender.Focus()
     End Sub
@@ -357,7 +357,7 @@ Public Class BroadcastManager
         End If
     End Sub
 
-    Private Sub txtPort_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtPort.KeyPress
+    Private Sub txtPort_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtPort.KeyPress
         Select Case e.KeyChar
             Case "0" To "9"
                 e.Handled = False
@@ -456,7 +456,7 @@ Public Class BroadcastManager
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbAutoConnect.CheckedChanged
+    Private Sub cbAutoConnect_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbAutoConnect.CheckedChanged
         If isLoading = True Or selectedID = Nothing Then Exit Sub
 
         If Not IsNothing(BroadcasterCollection.Item(selectedID)) Then
@@ -475,7 +475,7 @@ Public Class BroadcastManager
         End If
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudAutoReconnectionDelay.ValueChanged
+    Private Sub nudAutoReconnectionDelay_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudAutoReconnectionDelay.ValueChanged
         If isLoading = True Or selectedID = Nothing Then Exit Sub
 
         If Not IsNothing(BroadcasterCollection.Item(selectedID)) Then

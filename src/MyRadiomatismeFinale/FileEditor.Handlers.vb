@@ -185,7 +185,7 @@ Partial Public Class FileEditor
         End If
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtCancelSpectrum.Click
+    Private Sub BtCancelSpectrum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtCancelSpectrum.Click
         WaveForm.RenderStop()
     End Sub
 
