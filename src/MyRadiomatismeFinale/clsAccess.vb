@@ -15,7 +15,7 @@ Public Class clsAccess
     Private FoundInsertCreateOrUpdateCommand As Boolean
     Private VerifyExecuted As Boolean
 
-    Public Sub New(Optional ByVal Fichier As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DEFAULT]")
+    Public Sub New(Optional ByVal ConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DEFAULT]")
         If (Not IO.File.Exists(My.Application.Info.DirectoryPath & "\Database.ini")) Then
             IO.File.AppendAllText(My.Application.Info.DirectoryPath & "\Database.ini", "Database.mrm")
         End If
@@ -43,10 +43,10 @@ Public Class clsAccess
             End Try
         End If
 
-        Fichier = Fichier.Replace("[DEFAULT]", tempStr)
+        ConnectionString = ConnectionString.Replace("[DEFAULT]", tempStr)
 
         ' Ouvrir la connexion
-        AccCon = New OleDbConnection(Fichier)
+        AccCon = New OleDbConnection(ConnectionString)
         Try
             AccCon.Open()
         Catch ex As Exception
@@ -197,7 +197,7 @@ Public Class clsAccess
         End If
 
         Return CBool(Me.ComplexQuery("CREATE TABLE " & EscapeCharacters(TableName) & " " & _
-                                                "(" & IIf(tempStr2 = Nothing, tempStr, tempStr) & tempStr2 & ")"))
+                                                "(" & tempStr & tempStr2 & ")"))
     End Function
 
     Public Function VerifyValue(ByVal Text As Object) As String

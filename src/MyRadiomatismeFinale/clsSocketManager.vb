@@ -27,7 +27,6 @@ Public Class clsSocketManager
     Private Sub ServerCheck()
         Dim clients As New ArrayList 'Keep track of all clients
 
-        Dim dSave As DateTime = DateTime.Now
         Dim checkRead As New ArrayList 'Arraylist for the clients we want to see if there is something to read from
         Do
             'Add all clients into the ArrayList
@@ -87,7 +86,7 @@ Public Class clsSocketManager
                 ' Frm_Main's default instance is per thread, so the file is added and played on the
                 ' thread of the window this server was created for.
                 Playlist.Invoke(Sub()
-                                    Add_To_List(splitData(1).ToString, False, Playlist, -1, 0, Nothing)
+                                    Add_To_List(splitData(1), False, Playlist, -1, 0, Nothing)
                                     clsAudio.PlayNext(Playlist.Rows(0), -1, False, False)
                                 End Sub)
                 socket.Send(encoding.GetBytes("ADDTOPLAYLIST" & vbLf & True))

@@ -6,9 +6,9 @@ Module modBroadcast
     ''' Both fields are shared by the loading loops here; AddBroadcasterToList, which they call,
     ''' reads through its own reader.
     ''' </summary>
-    Private reader As OleDbDataReader, s1 As String
+    Private reader As OleDbDataReader, BroadcasterID As String
 #Region "Variables"
-    Private bj As String
+    Private NewID As String
     Public BroadcasterCollection As New Hashtable
 #End Region
 #Region "Storage temporaire"
@@ -51,24 +51,24 @@ Module modBroadcast
         If Not IsNothing(reader) Then
             If Not IsNothing(Broadcaster) Then
                 While reader.Read()
-                    s1 = reader("IDBroadcaster")
-                    If (Not IsNothing(BroadcasterCollection(s1))) Then
-                        If (BroadcasterCollection(s1).isActive) Then
+                    BroadcasterID = reader("IDBroadcaster")
+                    If (Not IsNothing(BroadcasterCollection(BroadcasterID))) Then
+                        If (BroadcasterCollection(BroadcasterID).isActive) Then
                             ' The stats timer may not exist yet, so it is checked for Nothing
                             ' before Enabled is read.
-                            If (Not CType(BroadcasterCollection(s1), clsBroadcast)._timerRecupStats Is Nothing AndAlso CType(BroadcasterCollection(s1), clsBroadcast)._timerRecupStats.Enabled) Then
-                                AddRow(s1, My.Resources.Diff_On, reader("Nom"), "0/0")
+                            If (Not CType(BroadcasterCollection(BroadcasterID), clsBroadcast)._timerRecupStats Is Nothing AndAlso CType(BroadcasterCollection(BroadcasterID), clsBroadcast)._timerRecupStats.Enabled) Then
+                                AddRow(BroadcasterID, My.Resources.Diff_On, reader("Nom"), "0/0")
                             Else
-                                AddRow(s1, My.Resources.Diff_On, reader("Nom"), "Inactif")
+                                AddRow(BroadcasterID, My.Resources.Diff_On, reader("Nom"), "Inactif")
                             End If
                         Else
-                            AddRow(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
+                            AddRow(BroadcasterID, My.Resources.Diff_Off, reader("Nom"), "Inactif")
                         End If
                     Else
-                        AddRow(s1, My.Resources.Diff_Off, reader("Nom"), "Inactif")
+                        AddRow(BroadcasterID, My.Resources.Diff_Off, reader("Nom"), "Inactif")
                         ' The row was already added just above, so False keeps this call from
                         ' adding a second row for the same ID.
-                        AddBroadcasterToList(s1, False)
+                        AddBroadcasterToList(BroadcasterID, False)
                     End If
                     Application.DoEvents()
                 End While
@@ -85,18 +85,18 @@ Module modBroadcast
     ''' </summary>
     Public Sub AddBroadcaster(Optional ByVal AddToList As Boolean = True)
         'Création de l'ID du diffuseur
-        bj = Hex(Now.Ticks)
+        NewID = Hex(Now.Ticks)
 
         'Insertion du schéma du diffuseur 
         If Not Access.ComplexQuery("INSERT INTO MRM_BROADCAST " & _
                                "(IDBroadcaster, Nom, ServerAddress, ServerPort, ServerPassword, ServerType, ServerMountPoint, ServerIsPublic, StationName, AudioFormat, AudioBitrate, AudioFrequency, AudioMode, AutoConnection, AutoReconnection, AutoReconnectDelay, RecupStats, ServerStatsPseudo, ServerStatsPassword, AudioSource, AudioSourceLineIn) " & _
                                 "VALUES" & _
-                                " (""" & bj & """, ""Mon serveur SHOUTcast"", ""localhost"", 8000, ""changeme"", 0,""/"", False,""Ma webradio"", 0, 128, 44100, 0, False, True, 5, True, ""admin"", ""changeme"", 0, -1)") Then
+                                " (""" & NewID & """, ""Mon serveur SHOUTcast"", ""localhost"", 8000, ""changeme"", 0,""/"", False,""Ma webradio"", 0, 128, 44100, 0, False, True, 5, True, ""admin"", ""changeme"", 0, -1)") Then
             MsgBox("Erreur lors de l'ajout d'un diffuseur sur Internet :" & ControlChars.CrLf & Access.LastError)
             Logger.LogMessage("Erreur lors d'une requête d'ajout de diffuseur (" & Access.LastError & ")")
         Else
             'Ajout à la liste pour la gestion
-            AddBroadcasterToList(bj, True)
+            AddBroadcasterToList(NewID, True)
         End If
     End Sub
     ''' <summary>
