@@ -61,18 +61,18 @@ Public Class FormDatabase
 
         ' These two names are refused as category names.
         If NewCat = "MusicFromDatabase" Or NewCat = "JingleFromDatabase" Then
-            MessageBox.Show("Ce nom est réservé pour le bon fonctionnement de My Radiomatisme." & Chr(13) & Chr(10) & "Veuillez en choisir un autre.")
+            MessageBox.Show("Ce nom est réservé pour le bon fonctionnement de My Radiomatisme." & vbCrLf & "Veuillez en choisir un autre.")
             Exit Sub
         End If
 
         If CategorieExists(NewCat) = False Then
             If Not Access.ComplexQuery("INSERT INTO mrm_categories (Nom, Couleur) VALUES ('" & Access.EscapeCharacters(NewCat) & "', -1)") Then
-                MessageBox.Show("Une erreur est survenue lors de l'insertion de la catégorie." + Chr(13) + Chr(10) + Chr(13) + Chr(10) + Access.LastError)
+                MessageBox.Show("Une erreur est survenue lors de l'insertion de la catégorie." + vbCrLf + vbCrLf + Access.LastError)
             Else
                 LoadCategories()
             End If
         Else
-            MessageBox.Show("La catégorie """ + NewCat + """ existe déjà." + Chr(13) + Chr(10) + "Veuillez choisir un autre nom.")
+            MessageBox.Show("La catégorie """ + NewCat + """ existe déjà." + vbCrLf + "Veuillez choisir un autre nom.")
         End If
     End Sub
 
@@ -94,16 +94,16 @@ Public Class FormDatabase
         'Suppression des règles de rotations utilisant la catégorie.
         If Not Access.ComplexQuery("DELETE FROM mrm_rotation_rules WHERE Action = 'Add(" & Access.EscapeCharacters(dgv_categories.Rows(idRow).Cells(1).Value) & ")'") Then
             'Affichage de l'erreur et fin du script.
-            MessageBox.Show("Erreur lors de la suppression des règles de rotation liées à la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ :" & Chr(13) & Chr(10) & Access.LastError)
+            MessageBox.Show("Erreur lors de la suppression des règles de rotation liées à la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ :" & vbCrLf & Access.LastError)
             Exit Sub
         Else
             'Affichage d'un message de réussite, la suppression finira quand même par s'exécuter.
-            MessageBox.Show("Une ou plusieurs règles de rotations contenant la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ ont été supprimées." & Chr(13) & Chr(10) & "Pensez à vérifier l'intégrité de vos règles de rotation.")
+            MessageBox.Show("Une ou plusieurs règles de rotations contenant la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ ont été supprimées." & vbCrLf & "Pensez à vérifier l'intégrité de vos règles de rotation.")
         End If
 
         'Suppression de la catégorie
         If Not Access.ComplexQuery("DELETE FROM mrm_categories WHERE IDCat=" & dgv_categories.Rows(idRow).Cells(0).Value) Then
-            MessageBox.Show("Une erreur est survenue lors de la suppression." + Chr(13) + Chr(10) + Chr(13) + Chr(10) + Access.LastError)
+            MessageBox.Show("Une erreur est survenue lors de la suppression." + vbCrLf + vbCrLf + Access.LastError)
         Else
             LoadCategories()
         End If
@@ -119,19 +119,19 @@ Public Class FormDatabase
             'Mise à jour des règles de rotation utilisant la catégorie.
             If Not Access.ComplexQuery("UPDATE mrm_rotation_rules SET `Action` = 'Add(" & Access.EscapeCharacters(NewCat) & ")' WHERE `Action` = 'Add(" & Access.EscapeCharacters(dgv_categories.Rows(idRow).Cells(1).Value) & ")'") Then
                 'Affichage de l'erreur et fin du script.
-                MessageBox.Show("Erreur lors de la mise à jour des règles de rotation liées à la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ :" & Chr(13) & Chr(10) & Access.LastError)
+                MessageBox.Show("Erreur lors de la mise à jour des règles de rotation liées à la catégorie """ & dgv_categories.Rows(idRow).Cells(1).Value & """ :" & vbCrLf & Access.LastError)
                 Exit Sub
             End If
 
             If Not Access.ComplexQuery("UPDATE mrm_categories SET Nom='" & Access.EscapeCharacters(NewCat) & "' " & _
                                        "WHERE IDCat=" & dgv_categories.Rows(idRow).Cells(0).Value) Then
-                MessageBox.Show("Une erreur est survenue lors du changement de nom." + Chr(13) + Chr(10) + Chr(13) + Chr(10) + Access.LastError)
+                MessageBox.Show("Une erreur est survenue lors du changement de nom." + vbCrLf + vbCrLf + Access.LastError)
             Else
                 ' Only the cell is updated, so the selection and colours stay as they are.
                 dgv_categories.Rows(idRow).Cells(1).Value = NewCat
             End If
         Else
-            MessageBox.Show("La catégorie existe déjà." + Chr(13) + Chr(10) + "Veuillez choisir un autre nom.")
+            MessageBox.Show("La catégorie existe déjà." + vbCrLf + "Veuillez choisir un autre nom.")
         End If
     End Sub
 
@@ -141,7 +141,7 @@ Public Class FormDatabase
         If cd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If Not Access.ComplexQuery("UPDATE mrm_categories SET Couleur='" & cd.Color.ToArgb & "' " & _
                                        "WHERE IDCat=" & dgv_categories.Rows(idRow).Cells(0).Value) Then
-                MessageBox.Show("Une erreur est survenue lors du changement de couleur." + Chr(13) + Chr(10) + Chr(13) + Chr(10) + Access.LastError)
+                MessageBox.Show("Une erreur est survenue lors du changement de couleur." + vbCrLf + vbCrLf + Access.LastError)
             Else
                 With dgv_categories.Rows(idRow)
                     .Cells(2).Value = cd.Color.ToArgb
@@ -280,7 +280,7 @@ Public Class FormDatabase
         ' This stream is used only to convert the summed byte count into seconds. Every stored
         ' position is therefore treated as 44100 Hz, 16-bit stereo, which is 176,400 bytes per
         ' second. For example, 17,640,000 bytes gives 100 s, shown as 00:01:40.
-        chan_mtm = Bass.BASS_StreamCreate(44100, 2, BASSFlag.BASS_DEFAULT, Nothing, CType(0, System.IntPtr))
+        chan_mtm = Bass.BASS_StreamCreate(44100, 2, BASSFlag.BASS_DEFAULT, Nothing, IntPtr.Zero)
         sec = Bass.BASS_ChannelBytes2Seconds(chan_mtm, i_mtm2)
         Bass.BASS_StreamFree(chan_mtm)
         ' The plural is added only above one, so zero reads "0 fichier".
@@ -317,7 +317,7 @@ Public Class FormDatabase
             Catch ex As Exception
                 ' A file that raises an exception is logged and left out; the next files are
                 ' still added.
-                Logger.LogMessage("Erreur d'ajout d'un fichier (" & Fichiers(i_atml) & ") : " & Chr(13) & Chr(10) & Chr(9) & ex.Message)
+                Logger.LogMessage("Erreur d'ajout d'un fichier (" & Fichiers(i_atml) & ") : " & vbCrLf & vbTab & ex.Message)
             End Try
         Next
         If MAJMusics = True Then
@@ -372,7 +372,7 @@ Public Class FormDatabase
                                    "" & False & _
                                    ")")
         If Not added Then
-            Logger.LogMessage("Erreur d'ajout d'un fichier (" & Fichier & ") : " & Chr(13) & Chr(10) & Chr(9) & Access.LastError)
+            Logger.LogMessage("Erreur d'ajout d'un fichier (" & Fichier & ") : " & vbCrLf & vbTab & Access.LastError)
         End If
         tags.Close(True)
         Return added
@@ -407,7 +407,7 @@ Public Class FormDatabase
                                    "" & False & _
                                    ")")
         If Not added Then
-            Logger.LogMessage("Erreur d'ajout d'un fichier (" & infStream.address & ") : " & Chr(13) & Chr(10) & Chr(9) & Access.LastError)
+            Logger.LogMessage("Erreur d'ajout d'un fichier (" & infStream.address & ") : " & vbCrLf & vbTab & Access.LastError)
         End If
 
         If MAJMusics = True Then
@@ -441,14 +441,14 @@ Public Class FormDatabase
 
         ' The "*" pattern takes every file, and AddToMusicList filters by extension. When GetFiles
         ' fails (a protected subfolder), the error is shown and no file is added.
-        Dim Playlist As String() = Nothing
+        Dim Fichiers As String() = Nothing
         Try
-            Playlist = IO.Directory.GetFiles(directory, "*", IIf(rep = Windows.Forms.DialogResult.Yes, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+            Fichiers = IO.Directory.GetFiles(directory, "*", IIf(rep = Windows.Forms.DialogResult.Yes, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
         Catch ex As Exception
-            MessageBox.Show("Impossible de parcourir le dossier :" & Chr(13) & Chr(10) & ex.Message)
+            MessageBox.Show("Impossible de parcourir le dossier :" & vbCrLf & ex.Message)
         End Try
         ' False skips the per-file label and refresh. The grid is reloaded once below.
-        AddToMusicList(Playlist, False)
+        AddToMusicList(Fichiers, False)
 
         ' The wait screen and tabs are restored only while frm_main is visible.
         If frm_main.Visible = True Then
@@ -514,7 +514,7 @@ Public Class FormDatabase
 
     Private Sub BtAddFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAddFile.Click
         If dgv_categories.SelectedRows.Count = 0 Then
-            MessageBox.Show("Vous devez sélectionner une catégorie dans" & Chr(13) & Chr(10) & "la liste de gauche avant d'ajouter des titres.")
+            MessageBox.Show("Vous devez sélectionner une catégorie dans" & vbCrLf & "la liste de gauche avant d'ajouter des titres.")
             Exit Sub
         End If
 
@@ -533,7 +533,7 @@ Public Class FormDatabase
 
     Private Sub BtAddDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAddDirectory.Click
         If dgv_categories.SelectedRows.Count = 0 Then
-            MessageBox.Show("Vous devez sélectionner une catégorie dans" & Chr(13) & Chr(10) & "la liste de gauche avant d'ajouter des titres.")
+            MessageBox.Show("Vous devez sélectionner une catégorie dans" & vbCrLf & "la liste de gauche avant d'ajouter des titres.")
             Exit Sub
         End If
 
@@ -545,7 +545,7 @@ Public Class FormDatabase
 
     Private Sub BtAddFlux_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtAddFlux.Click
         If dgv_categories.SelectedRows.Count = 0 Then
-            MessageBox.Show("Vous devez sélectionner une catégorie dans" & Chr(13) & Chr(10) & "la liste de gauche avant d'ajouter des titres.")
+            MessageBox.Show("Vous devez sélectionner une catégorie dans" & vbCrLf & "la liste de gauche avant d'ajouter des titres.")
             Exit Sub
         End If
 
@@ -564,7 +564,7 @@ Public Class FormDatabase
 
     Private Sub BtEditFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtEditFiles.Click
         If dgv_musiques.SelectedRows.Count = 0 Then
-            MessageBox.Show("Vous devez sélectionner au moins un titre dans la liste" & Chr(13) & Chr(10) & "ci-dessous avant de pouvoir lancer l'editeur de fichiers.")
+            MessageBox.Show("Vous devez sélectionner au moins un titre dans la liste" & vbCrLf & "ci-dessous avant de pouvoir lancer l'editeur de fichiers.")
             Exit Sub
         End If
         Me.Hide()
@@ -573,7 +573,7 @@ Public Class FormDatabase
     End Sub
     Private Sub dgv_musiques_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_musiques.CellDoubleClick
         If dgv_musiques.SelectedRows.Count = 0 Then
-            MessageBox.Show("Vous devez sélectionner au moins un titre dans la liste" & Chr(13) & Chr(10) & "ci-dessous avant de pouvoir lancer l'editeur de fichiers.")
+            MessageBox.Show("Vous devez sélectionner au moins un titre dans la liste" & vbCrLf & "ci-dessous avant de pouvoir lancer l'editeur de fichiers.")
             Exit Sub
         End If
         Me.Hide()

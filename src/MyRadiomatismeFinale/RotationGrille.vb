@@ -90,10 +90,10 @@ Public Class RotationGrille
 
         For k = 0 To 3
             ' DoWork runs off the UI thread, so the row is added to the grid through Invoke.
-            Invoke((New AddRow(AddressOf DgvRules.Rows.Add)))
+            Invoke(New AddRow(AddressOf DgvRules.Rows.Add))
 
             ' Row k holds minute k * 15: rows 0 to 3 are :00, :15, :30 and :45.
-            tabArLst = RotationGrid.GetListsByMinute(day, CInt(k * 15))
+            tabArLst = RotationGrid.GetListsByMinute(day, k * 15)
 
             For j = 0 To 23
 
