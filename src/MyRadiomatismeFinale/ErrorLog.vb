@@ -23,9 +23,7 @@ Public Class ErrorLog
     End Sub
 
     Public Sub LogMessage(ByVal Message As String)
-        Static Msg(0 To 0) As String
-        Msg(0) = Now & " : " & Message
-        FileWriter.WriteLine(Msg(0))
+        FileWriter.WriteLine(Now & " : " & Message)
     End Sub
 
 End Class

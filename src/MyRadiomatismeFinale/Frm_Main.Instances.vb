@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.Data.OleDb
-Imports MyRadiomatismeFinale.modFilesFoldersManager
 Imports System.Drawing.Drawing2D
 
 Namespace MyRadiomatismeFinale

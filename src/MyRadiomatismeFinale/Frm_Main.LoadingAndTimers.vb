@@ -248,7 +248,7 @@ Partial Public Class Frm_Main
         SetCompressorStatut(ChannelMix, False)
 
         BassMix.BASS_Mixer_ChannelPause(ChannelMix)
-        BassMix.BASS_Mixer_ChannelRemove((clsAudio(clsAudio.CurrentChannel).Channel))
+        BassMix.BASS_Mixer_ChannelRemove(clsAudio(clsAudio.CurrentChannel).Channel)
         Bass.BASS_StreamFree(ChannelMix)
         Bass.BASS_Free()
     End Sub
@@ -320,23 +320,23 @@ Partial Public Class Frm_Main
         ' Over one 500 ms tick at a time these branches give: green above 30 s; green and orange
         ' alternating from 30 s to 20 s; steady orange from 20 s to 13 s; orange and red
         ' alternating from 13 s to 5 s; steady red at 5 s or less.
-        If curSec <= 30D AndAlso ProgressState = PROGRESS_STATE.STATE_NORMAL Then
+        If curSec <= 30 AndAlso ProgressState = PROGRESS_STATE.STATE_NORMAL Then
             ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON
             pb_Progress.FillColor = Color.Orange
 
-        ElseIf curSec <= 10D AndAlso ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON Then
+        ElseIf curSec <= 10 AndAlso ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON Then
             pb_Progress.FillColor = Color.Red
             ProgressState = PROGRESS_STATE.STATE_READY_TO_NEXT
 
-        ElseIf curSec > 5D AndAlso curSec <= 13D AndAlso ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON Then
+        ElseIf curSec > 5 AndAlso curSec <= 13 AndAlso ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON Then
             pb_Progress.FillColor = Color.Red
             ProgressState = PROGRESS_STATE.STATE_READY_TO_NEXT
 
-        ElseIf ProgressState = PROGRESS_STATE.STATE_READY_TO_NEXT AndAlso curSec > 5D Then
+        ElseIf ProgressState = PROGRESS_STATE.STATE_READY_TO_NEXT AndAlso curSec > 5 Then
             ProgressState = PROGRESS_STATE.STATE_SLIDE_SOON
             pb_Progress.FillColor = Color.Orange
 
-        ElseIf curSec > 20D AndAlso pb_Progress.FillColor <> Color.DarkGreen Then
+        ElseIf curSec > 20 AndAlso pb_Progress.FillColor <> Color.DarkGreen Then
             pb_Progress.FillColor = Color.DarkGreen
             ProgressState = PROGRESS_STATE.STATE_NORMAL
         End If
@@ -372,33 +372,33 @@ Partial Public Class Frm_Main
 
             ' -------------minutage intro
             Dim bytesM As Long
-            Dim ms As Single
+            Dim secs As Single
 
             If clsAudio(clsAudio.CurrentChannel).Position >= 0 Then
                 ' Column 13 holds the intro point in bytes. The gap to the current position is
                 ' clamped at zero so a passed intro never shows a negative countdown.
                 bytesM = CLng(clsAudio(clsAudio.CurrentChannel).Row.Cells(13).Value - clsAudio(clsAudio.CurrentChannel).Position)
                 If bytesM < 0 Then bytesM = 0
-                If bytesM > 0 Then ms = Bass.BASS_ChannelBytes2Seconds(clsAudio(clsAudio.CurrentChannel).Channel, bytesM)
+                If bytesM > 0 Then secs = Bass.BASS_ChannelBytes2Seconds(clsAudio(clsAudio.CurrentChannel).Channel, bytesM)
             Else
-                ms = 0
+                secs = 0
                 bytesM = 0
             End If
             If Lbl_Intro.Text <> "00:00.0" Or bytesM >= 0 Then
                 If bytesM > 0 Then ' Si IN (ou CUEIN) existe 
                     ' The intro label blinks only during the last 10 s before the intro point. The
                     ' check on Enabled avoids restarting the timer on every 15 ms tick.
-                    If ms > 10 AndAlso TimerIntro.Enabled Then
+                    If secs > 10 AndAlso TimerIntro.Enabled Then
                         TimerIntro.Stop()
                         Lbl_Intro.ForeColor = Color.Black
                         IntroState = HIGHLIGHT_STATE.STATE_NORMAL
-                    ElseIf ms <= 10 AndAlso Not (TimerIntro.Enabled) Then
+                    ElseIf secs <= 10 AndAlso Not (TimerIntro.Enabled) Then
                         TimerIntro.Start()
                     End If
 
                     ' Below 3 s the blink speeds up to 100 ms. It is set back to 250 ms when the
                     ' intro panel is hidden, so the next track starts slow again.
-                    If ms <= 3 AndAlso TimerIntro.Interval = 250 Then TimerIntro.Interval = 100
+                    If secs <= 3 AndAlso TimerIntro.Interval = 250 Then TimerIntro.Interval = 100
 
                     Lbl_Intro.Text = SetFormat(bytesM, clsAudio(clsAudio.CurrentChannel).Channel, "MMSSF")
                     If FLPIntro.Visible = False Then FLPIntro.Show()

@@ -35,7 +35,6 @@ Partial Public Class Frm_Main
             End If
             If IsNothing(REditor) = False Then
                 REditor.Hide()
-                REditor.Hide()
             End If
         End If
 
@@ -272,7 +271,7 @@ Partial Public Class Frm_Main
         If IsNothing(clsAudio) Then Exit Sub
         If clsAudio.isPlaying(-1) = False Then Exit Sub
         If clsAudio(clsAudio.CurrentChannel).Row.Cells(2).Value.ToString.ToLower.StartsWith("http://") Then Exit Sub
-        ' Cells(14) holds the track length in seconds. This shows a preview of the position under
+        ' Cells(14) holds the mix point in bytes. This shows a preview of the position under
         ' the cursor, and playback only moves on MouseDown.
         Lbl_Remain.Text = SetFormat(clsAudio(clsAudio.CurrentChannel).Row.Cells(14).Value - clsAudio.GetPosition(e.X, sender.Width), clsAudio(clsAudio.CurrentChannel).Channel, "MMSSF") ' secs - pos; restant.
         Lbl_Passed.Text = SetFormat(clsAudio.GetPosition(e.X, sender.Width), clsAudio(clsAudio.CurrentChannel).Channel, "MMSSF")
