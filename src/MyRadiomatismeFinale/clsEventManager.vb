@@ -81,13 +81,13 @@ Public Class clsEventManager
         If Me.EventList.Count = 0 Then Exit Sub
         ' This uses the same weekday numbering as clsEvent.LoadEvent, with Monday as 1.
         Dim dtINow As Integer = DatePart(DateInterval.Weekday, dtNow, Microsoft.VisualBasic.FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1)
-        Dim SomeEvent = From theEvent In Me.EventList
+        Dim DueEvents = From theEvent In Me.EventList
                         Where theEvent.Value.Once = True AndAlso theEvent.Value.DateOnce > dtLast AndAlso theEvent.Value.DateOnce <= dtNow OrElse _
                             theEvent.Value.Once = False AndAlso theEvent.Value.Hours.ContainsKey(dtINow) AndAlso theEvent.Value.Hours(dtINow).Any(Function(hour) dtNow.Date.Add(TimeSpan.Parse(hour)) > dtLast AndAlso dtNow.Date.Add(TimeSpan.Parse(hour)) <= dtNow)
                         Order By theEvent.Value.Priority Descending
         ' The query runs here. Higher Priority events execute first. An event that fails is logged
         ' and counted as finished, and the next ones still run.
-        For Each kvp As KeyValuePair(Of String, clsEvent) In SomeEvent
+        For Each kvp As KeyValuePair(Of String, clsEvent) In DueEvents
             Try
                 kvp.Value.ExecuteEvent()
             Catch ex As Exception

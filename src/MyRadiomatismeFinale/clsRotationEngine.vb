@@ -330,7 +330,6 @@ Public Class clsRotationEngine
                     Return False
                 Else
                     lastPlay = CDate(resultSet)
-                    Dim dernierPassage As Int64 = DateDiff(DateInterval.Hour, lastPlay, Now)
                     If DateDiff(DateInterval.Hour, lastPlay, Now) < Config("ConstraintRepeatAlbum") Then
                         Return False
                     End If

@@ -22,7 +22,7 @@ Public Class clsRotationRules
     Public Function GetLists() As ArrayList
         Dim lst As New ArrayList
 
-        Dim toto(3) As String
+        Dim ListRow(3) As String
         Me.reader = Access.ComplexQuery("SELECT IDList, Nom, Couleur FROM mrm_rotations_lists")
         If IsNothing(Me.reader) Then
 
@@ -33,11 +33,11 @@ Public Class clsRotationRules
             Do While Me.reader.Read
                 ' A fresh array per row is required: without it every item added would reference
                 ' the same array and all would show the last row.
-                ReDim toto(2)
-                toto(0) = Me.reader(0)
-                toto(1) = Me.reader(1)
-                toto(2) = Me.reader(2)
-                lst.Add(toto)
+                ReDim ListRow(2)
+                ListRow(0) = Me.reader(0)
+                ListRow(1) = Me.reader(1)
+                ListRow(2) = Me.reader(2)
+                lst.Add(ListRow)
             Loop
 
             Return lst

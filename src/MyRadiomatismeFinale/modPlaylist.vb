@@ -423,7 +423,7 @@ Module modPlaylist
                 theIndex = CShort(listRef.Rows.Item(n).Index)
                 'Suppression des structures
                 Access.ComplexQuery("UPDATE mrm_musiques SET inPlaylist = 0 WHERE IDMus = " & listRef.Rows(n).Cells(1).Value, 0)
-                Frm_Main.Playlist.Rows.RemoveAt(CInt(n))
+                Frm_Main.Playlist.Rows.RemoveAt(n)
                 If theIndex = 0 Then MajDiffInfos()
             Catch
 
@@ -788,7 +788,7 @@ Module modPlaylist
 
     End Function
 
-    Public Sub AddToDataGridView_From_Another(ByRef Source As DataGridView, ByVal Row As DataGridViewRow)
+    Public Sub AddToDataGridView_From_Another(ByRef Target As DataGridView, ByVal Row As DataGridViewRow)
 
         ' Visual Basic array bounds are upper bounds, so this array has one slot more than the row
         ' has cells, and the last slot stays Nothing.
@@ -798,7 +798,7 @@ Module modPlaylist
             ArrOne(i) = Row.Cells(i).Value
         Next
 
-        Source.Rows.Add(ArrOne)
+        Target.Rows.Add(ArrOne)
 
     End Sub
 
@@ -818,7 +818,7 @@ Module modPlaylist
     Public Sub Enable_ButtonPlay(ByRef active As Boolean)
 
         If active = True Then
-            Frm_Main.Btn_Play.Image = CType(My.Resources.Play, Bitmap)
+            Frm_Main.Btn_Play.Image = My.Resources.Play
         Else
             Frm_Main.Btn_Play.Image = My.Resources.Play_Disabled
         End If
