@@ -12,7 +12,7 @@ Public Class clsAccess
 
     Private FoundSelectCommand As Boolean
     Private FoundExecuteScalarCommand As Boolean
-    Private FoundInsertCreateOrUpdateCommand As Boolean
+    Private FoundInsertOrCreateCommand As Boolean
     Private VerifyExecuted As Boolean
 
     Public Sub New(Optional ByVal ConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DEFAULT]")
@@ -81,7 +81,7 @@ Public Class clsAccess
                                     QueryString.StartsWith("SELECT MAX(") Or _
                                     QueryString.StartsWith("SELECT MIN(") Or _
                                     QueryString.StartsWith("SELECT SUM(")
-        FoundInsertCreateOrUpdateCommand = QueryString.StartsWith("INSERT ") Or _
+        FoundInsertOrCreateCommand = QueryString.StartsWith("INSERT ") Or _
                                            QueryString.StartsWith("CREATE ")
 
         AccCmd = AccCon.CreateCommand()
@@ -97,7 +97,7 @@ Public Class clsAccess
             ElseIf FoundSelectCommand And FoundExecuteScalarCommand Then
                 ComplexQuery = AccCmd.ExecuteScalar()
             Else
-                VerifyExecuted = FoundInsertCreateOrUpdateCommand
+                VerifyExecuted = FoundInsertOrCreateCommand
                 ' For UPDATE or DELETE, the affected row count comes back through
                 ' NombreValeursRetournees.
                 NombreValeursRetournees = AccCmd.ExecuteNonQuery()
@@ -110,14 +110,14 @@ Public Class clsAccess
             _LastError = ex.Message
             ' On failure, SELECT returns Nothing and everything else returns False, with the
             ' message in LastError.
-            If FoundInsertCreateOrUpdateCommand Then
+            If FoundInsertOrCreateCommand Then
                 ComplexQuery = False
                 VerifyExecuted = False
             ElseIf FoundSelectCommand And Not FoundExecuteScalarCommand Then
                 ComplexQuery = Nothing
             ElseIf FoundSelectCommand And FoundExecuteScalarCommand Then
                 ComplexQuery = Nothing
-            ElseIf FoundInsertCreateOrUpdateCommand Then
+            ElseIf FoundInsertOrCreateCommand Then
                 ComplexQuery = False
             Else
                 ComplexQuery = False
@@ -126,7 +126,7 @@ Public Class clsAccess
 
         AccCmd.Dispose()
 
-        If VerifyExecuted AndAlso FoundInsertCreateOrUpdateCommand Then
+        If VerifyExecuted AndAlso FoundInsertOrCreateCommand Then
             ComplexQuery = True
         End If
         End SyncLock
