@@ -118,10 +118,12 @@ Public Class RotationGrille
 
                 ' Mono's cell setter inserts the new cell at j instead of replacing the old one, so the
                 ' old one is taken out first and each row keeps its 24 cells. Like the row, the cell
-                ' is put in the grid through Invoke.
+                ' is put in the grid through Invoke. Mono's collection does not redraw the grid, so
+                ' the new cell is invalidated to be drawn.
                 Invoke(New MethodInvoker(Sub()
                                              DgvRules.Rows(k).Cells.RemoveAt(j)
                                              DgvRules.Rows(k).Cells(j) = cbc
+                                             DgvRules.InvalidateCell(j, k)
                                          End Sub))
 
             Next
